@@ -1,0 +1,2 @@
+Friend Class WshShellClass
+End Class
