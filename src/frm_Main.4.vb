@@ -169,7 +169,7 @@ Partial Public Class frm_Main
         For i As Integer = 0 To dgv_WSH.Rows.Count - 1
             dgv_WSH.Rows.Item(i).HeaderCell.Value = (i + 1).ToString()
         Next
-        dgv_WSH.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+        If dgv_WSH.Rows.Count > 0 Then dgv_WSH.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
         dgv_WSH.RowHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
     End Sub
 
