@@ -257,7 +257,7 @@ Partial Public Class frm_Main
 
 #Region "Get History >> 2022/10/26"
 
-    Private Sub btn_Get_Histroy_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Get_Histroy_Click(sender As Object, e As EventArgs) Handles btn_Get_History.Click
         Try
 
             lbl_Msg_Top.Text = "・・・"
@@ -457,7 +457,7 @@ Partial Public Class frm_Main
         WMI = Nothing
     End Sub
 
-    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         UpdateSession.ClientApplicationID = "WULF3 Script"
         Try
             ' Only installed updates that are not hidden are returned. The result is read later on

@@ -46,7 +46,7 @@ Partial Public Class frm_Main
         TotalHist = UpdateSearcher.GetTotalHistoryCount()
 
         ' Windows Update 履歴情報の取得
-        UpdateHistory = UpdateSearcher.QueryHistory(1, TotalHist)
+        UpdateHistory = UpdateSearcher.QueryHistory(0, TotalHist)
 
         Try
             ' Read update history

@@ -29,6 +29,7 @@ Friend Module UI
         Dim failure As ExceptionDispatchInfo = Nothing
         Using done As New ManualResetEventSlim()
             work.Add(Sub()
+                         Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
                          Dim unexpected As New List(Of String)()
                          Dim seen As New HashSet(Of Form)()
                          Dim timer As New Windows.Forms.Timer() With {.Interval = 50}
@@ -68,6 +69,18 @@ Friend Module UI
         Next
     End Sub
 
+    ''' <summary>Closes the next message boxes, keeping their texts.</summary>
+    Friend Function ExpectMessages(count As Integer) As List(Of String)
+        Dim texts As New List(Of String)()
+        For i = 1 To count
+            Expect(Sub(box)
+                       texts.Add(MessageText(box))
+                       box.Close()
+                   End Sub)
+        Next
+        Return texts
+    End Function
+
     ''' <summary>The text of a message box (Mono's MessageBoxForm keeps it in msgbox_text).</summary>
     Friend Function MessageText(box As Form) As String
         Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(box))
@@ -77,6 +90,11 @@ Friend Module UI
     Friend Sub UseHost(Optional file As String = "host.xml")
         Environment.SetEnvironmentVariable("WINDOWS_HOST", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file))
     End Sub
+
+    ''' <summary>The texts of a grid's column, row by row.</summary>
+    Friend Function Column(grid As DataGridView, index As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) Convert.ToString(row.Cells(index).Value)).ToArray()
+    End Function
 
     Friend Function HistoryFolder() As String
         Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "AppData", "Local", "WULF3")
