@@ -38,6 +38,7 @@ Public Class frm_Export
     Private Sub frm_Export_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' エクスポート準備
         dgv_Export.Visible = False
+        dgv_Export.Rows.Clear()
         ' wsh_dgv→dgv_Export設定
         For row As Integer = 0 To frm_Main.dgv_WSH.RowCount - 1
             With frm_Main

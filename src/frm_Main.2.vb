@@ -239,7 +239,7 @@ Partial Public Class frm_Main
     ''' <summary>
     ''' メインとサブのDGV（dgv_WSH）の行の高さをシンクロさせる
     ''' </summary>
-    Private Sub dgv_WSH_RowHeightChanged(sender As Object, e As DataGridViewRowEventArgs)
+    Private Sub dgv_WSH_RowHeightChanged(sender As Object, e As DataGridViewRowEventArgs) Handles dgv_WSH.RowHeightChanged
         IgnoreEvent = False
 
         Me.SuspendLayout()

@@ -211,7 +211,7 @@ Partial Public Class frm_Main
         End Try
     End Sub
 
-    Private Sub dgv_WSH_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub dgv_WSH_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv_WSH.ColumnHeaderMouseClick
         Dim cell = dgv_WSH.Columns(e.ColumnIndex)
         'Rt Clickでcontext メニュー
         If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -235,11 +235,11 @@ Partial Public Class frm_Main
             End If
         End If
     End Sub
-    Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
         Dim mySender As String = e.ClickedItem.Name
         cls_ContextMenu.prc_Clicked_ContextMenu_WSH(mySender)
     End Sub
-    Private Sub btn_Search_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Search_Click(sender As Object, e As EventArgs) Handles btn_Search.Click
         btn_Search.Enabled = False
         frm_Search.Show()
     End Sub
@@ -269,11 +269,11 @@ Partial Public Class frm_Main
         ' summary width 300 give X=774; Y is 104 below the main form's top.
         frm_Summary.Location = New Point(Me.Location.X + Me.Width - frm_Summary.Width - 26, Me.Location.Y + 104)
     End Sub
-    Private Sub btn_Export_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Export_Click(sender As Object, e As EventArgs) Handles btn_Export.Click
         btn_Export.BackColor = Color.Gainsboro
         frm_Export.ShowDialog()
     End Sub
-    Private Sub btn_WinUpd_Click(sender As Object, e As EventArgs)
+    Private Sub btn_WinUpd_Click(sender As Object, e As EventArgs) Handles btn_WindowsUpdate.Click
         '旧バージョンＯＳならwuapp、そうでなければms-setting
         If frm_OS_Info.osBuild <= "9600" Then
             Process.Start("wuapp.exe")
@@ -306,13 +306,13 @@ Partial Public Class frm_Main
             End If
         End If
     End Sub
-    Private Sub btn_CoffeeWare_Click(sender As Object, e As EventArgs)
+    Private Sub btn_CoffeeWare_Click(sender As Object, e As EventArgs) Handles btn_CoffeeWare.Click
         frm_CoffeeWare.ShowDialog()
     End Sub
     Private Sub btn_OS_Info_Click(sender As Object, e As EventArgs) Handles btn_OS_Info.Click
         frm_OS_Info.ShowDialog()
     End Sub
-    Private Sub btn_Settings_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Settings_Click(sender As Object, e As EventArgs) Handles btn_Settings.Click
         frm_Settings.ShowDialog()
     End Sub
 
@@ -332,7 +332,7 @@ Partial Public Class frm_Main
         frm_WebBrowser.Show()
     End Sub
 
-    Private Sub btn_SendMail_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SendMail_Click(sender As Object, e As EventArgs) Handles btn_SendMail.Click
         frm_SendMail.ShowDialog()
     End Sub
 
@@ -363,7 +363,7 @@ Partial Public Class frm_Main
         End If
     End Sub
 
-    Private Sub dgv_WSH_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub dgv_WSH_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv_WSH.CellMouseDoubleClick
         If is_BGWorker_Running Then
             Exit Sub
         End If
@@ -378,7 +378,7 @@ Partial Public Class frm_Main
         End With
     End Sub
 
-    Private Sub dgv_WSH_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub dgv_WSH_MouseDown(sender As Object, e As MouseEventArgs) Handles dgv_WSH.MouseDown
         If is_BGWorker_Running Then
             Exit Sub
         End If
@@ -406,19 +406,19 @@ Partial Public Class frm_Main
 
     End Sub
 
-    Private Sub btn_Get_History_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_Get_History_MouseEnter(sender As Object, e As EventArgs) Handles btn_Get_History.MouseEnter
         btn_Get_History.BackColor = colorEnter
         lbl_Msg_Top.Text = ToolTip1.GetToolTip(btn_Get_History)
     End Sub
-    Private Sub btn_Get_History_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_Get_History_MouseLeave(sender As Object, e As EventArgs) Handles btn_Get_History.MouseLeave
         btn_Get_History.BackColor = colorLeave
         lbl_Msg_Top.Text = ""
     End Sub
-    Private Sub btn_Search_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_Search_MouseEnter(sender As Object, e As EventArgs) Handles btn_Search.MouseEnter
         btn_Search.BackColor = colorEnter
         lbl_Msg_Top.Text = ToolTip1.GetToolTip(btn_Search)
     End Sub
-    Private Sub btn_Search_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_Search_MouseLeave(sender As Object, e As EventArgs) Handles btn_Search.MouseLeave
         btn_Search.BackColor = colorLeave
         lbl_Msg_Top.Text = ""
     End Sub
@@ -430,27 +430,27 @@ Partial Public Class frm_Main
         btn_Show_Summary.BackColor = colorLeave
         lbl_Msg_Top.Text = ""
     End Sub
-    Private Sub btn_Export_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_Export_MouseEnter(sender As Object, e As EventArgs) Handles btn_Export.MouseEnter
         btn_Export.BackColor = colorEnter
         lbl_Msg_Top.Text = ToolTip1.GetToolTip(btn_Export)
     End Sub
-    Private Sub btn_Export_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_Export_MouseLeave(sender As Object, e As EventArgs) Handles btn_Export.MouseLeave
         btn_Export.BackColor = colorLeave
         lbl_Msg_Top.Text = ""
     End Sub
-    Private Sub btn_WindowsUpdate_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_WindowsUpdate_MouseEnter(sender As Object, e As EventArgs) Handles btn_WindowsUpdate.MouseEnter
         btn_WindowsUpdate.BackColor = colorEnter
         lbl_Msg_Top.Text = ToolTip1.GetToolTip(btn_WindowsUpdate)
     End Sub
-    Private Sub btn_WindowsUpdate_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_WindowsUpdate_MouseLeave(sender As Object, e As EventArgs) Handles btn_WindowsUpdate.MouseLeave
         btn_WindowsUpdate.BackColor = colorLeave
         lbl_Msg_Top.Text = ""
     End Sub
-    Private Sub btn_CoffeeWare_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_CoffeeWare_MouseEnter(sender As Object, e As EventArgs) Handles btn_CoffeeWare.MouseEnter
         btn_CoffeeWare.BackColor = colorEnter
         lbl_Msg_Top.Text = ToolTip1.GetToolTip(btn_CoffeeWare)
     End Sub
-    Private Sub btn_CoffeeWare_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_CoffeeWare_MouseLeave(sender As Object, e As EventArgs) Handles btn_CoffeeWare.MouseLeave
         ' The resting colours of CoffeeWare and Bravelor differ from colorLeave.
         btn_CoffeeWare.BackColor = Color.SaddleBrown
         lbl_Msg_Top.Text = ""
@@ -475,12 +475,12 @@ Partial Public Class frm_Main
         ' including the hidden-count message.
         prc_Display_Msg_Bottom()
     End Sub
-    Private Sub btn_Settings_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_Settings_MouseEnter(sender As Object, e As EventArgs) Handles btn_Settings.MouseEnter
         btn_Settings.BackColor = colorEnter
         lbl_Msg_Bottom.Text = ToolTip1.GetToolTip(btn_Settings)
         lbl_Msg_Bottom.BackColor = Color.Yellow
     End Sub
-    Private Sub btn_Settings_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_Settings_MouseLeave(sender As Object, e As EventArgs) Handles btn_Settings.MouseLeave
         btn_Settings.BackColor = Color.White
         lbl_Msg_Bottom.BackColor = Nothing
         prc_Display_Msg_Bottom()
@@ -497,12 +497,12 @@ Partial Public Class frm_Main
         prc_Display_Msg_Bottom()
     End Sub
 
-    Private Sub btn_SendMail_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub btn_SendMail_MouseEnter(sender As Object, e As EventArgs) Handles btn_SendMail.MouseEnter
         btn_SendMail.BackColor = colorEnter
         lbl_Msg_Bottom.Text = ToolTip1.GetToolTip(btn_SendMail)
         lbl_Msg_Bottom.BackColor = Color.Yellow
     End Sub
-    Private Sub btn_SendMail_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub btn_SendMail_MouseLeave(sender As Object, e As EventArgs) Handles btn_SendMail.MouseLeave
         btn_SendMail.BackColor = Color.White
         lbl_Msg_Bottom.BackColor = Nothing
         prc_Display_Msg_Bottom()

@@ -20,7 +20,7 @@ Partial Public Class frm_Main
 
 #Region "Data Displays"
 
-    Private Sub dgv_WSH_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub dgv_WSH_MouseEnter(sender As Object, e As EventArgs) Handles dgv_WSH.MouseEnter
         ' Hints show only when the grid has rows and no background work is running, so status text
         ' shown during that work is not overwritten.
         If Not is_BGWorker_Running AndAlso dgv_WSH.RowCount > 0 Then
@@ -33,7 +33,7 @@ Partial Public Class frm_Main
         End If
     End Sub
 
-    Private Sub dgv_WSH_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub dgv_WSH_MouseLeave(sender As Object, e As EventArgs) Handles dgv_WSH.MouseLeave
         ' Same guard as on enter: while background work runs, both labels are left as they are.
         If Not is_BGWorker_Running Then
             lbl_Msg_Top.Text = ""

@@ -5,7 +5,7 @@ Public Class HistoryTests
         UI.UseHost()
         UI.Run(Sub()
                    Dim main = UI.StartMain()
-                   main.btn_Get_History.PerformClick()
+                   UI.GetHistory(main)
                    Dim grid = main.dgv_WSH
                    ' No non-KB title, IME dictionary, preview (no title), uninstalled, hidden or
                    ' duplicate row; the Office row stays though neither WMI nor the agent knows it.
@@ -30,7 +30,7 @@ Public Class HistoryTests
         UI.Run(Sub()
                    Dim main = UI.StartMain()
                    Dim messages = UI.ExpectMessages(1)
-                   main.btn_Get_History.PerformClick()
+                   UI.GetHistory(main)
                    Assert.StartsWith("Windows Update の履歴はありません。", messages.Single())
                    Assert.Equal(0, main.dgv_WSH.RowCount)
                    Assert.Equal("Windows Update の履歴はありません。", main.lbl_Msg_Bottom.Text)

@@ -35,9 +35,14 @@ Friend Module UI
                          Dim timer As New Windows.Forms.Timer() With {.Interval = 50}
                          AddHandler timer.Tick,
                              Sub()
-                                 For Each form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible AndAlso seen.Add(f)).ToList()
+                                 Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                                 seen.IntersectWith(open)
+                                 For Each form In open.Where(Function(f) seen.Add(f)).ToList()
+                                     AddHandler form.FormClosed, Sub() seen.Remove(form)
                                      If answers.Count > 0 Then
-                                         answers.Dequeue()(form)
+                                         ' Answered outside the tick, so that the timer still ticks in a window the answer opens.
+                                         Dim answer = answers.Dequeue()
+                                         form.BeginInvoke(Sub() answer(form))
                                      Else
                                          unexpected.Add(form.Text & ": " & MessageText(form))
                                          form.Close()
@@ -57,7 +62,9 @@ Friend Module UI
                              done.Set()
                          End Try
                      End Sub)
-            done.Wait()
+            If Not done.Wait(TimeSpan.FromMinutes(2)) Then
+                Throw New TimeoutException("Still open: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name & If(f.Modal, " (modal)", ""))))
+            End If
         End Using
         failure?.Throw()
     End Sub
@@ -91,10 +98,31 @@ Friend Module UI
         Environment.SetEnvironmentVariable("WINDOWS_HOST", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file))
     End Sub
 
+    ''' <summary>Clicks 履歴取得 and lets the update search's worker finish.</summary>
+    Friend Sub GetHistory(main As WULF3.frm_Main)
+        main.btn_Get_History.PerformClick()
+        While main.BackgroundWorker1.IsBusy
+            Application.DoEvents()
+        End While
+    End Sub
+
+    ''' <summary>Clicks a menu item as the user does, which raises its menu's ItemClicked.</summary>
+    Friend Sub Click(item As ToolStripItem)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item.Owner, {New ToolStripItemClickedEventArgs(item)})
+    End Sub
+
     ''' <summary>The texts of a grid's column, row by row.</summary>
     Friend Function Column(grid As DataGridView, index As Integer) As String()
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) Convert.ToString(row.Cells(index).Value)).ToArray()
     End Function
+
+    ''' <summary>Writes a host file of these elements (with the OS of host.xml) and points the stand-in at it.</summary>
+    Friend Sub WriteHost(elements As String)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "wulf3-test-host.xml")
+        Dim os = Xml.Linq.XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "host.xml")).Root.Element("Win32_OperatingSystem")
+        IO.File.WriteAllText(file, "<WindowsHost>" & os.ToString() & elements & "</WindowsHost>")
+        Environment.SetEnvironmentVariable("WINDOWS_HOST", file)
+    End Sub
 
     Friend Function HistoryFolder() As String
         Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "AppData", "Local", "WULF3")

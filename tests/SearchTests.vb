@@ -1,0 +1,67 @@
+Imports Microsoft.Win32
+
+Public Class SearchTests
+
+    ''' <summary>Three updates installed this month, one month ago and two months ago.</summary>
+    Private Shared Sub UseRecentHost()
+        Dim host As String = ""
+        For Each update In {(0, "5040001", "Critical"), (1, "5040002", "Important"), (2, "5040003", "Important")}
+            Dim day = Date.Today.AddMonths(-update.Item1).ToString("yyyy-MM-01T10:00:00")
+            host &= $"<Win32_QuickFixEngineering HotFixID=""KB{update.Item2}"" Caption="""" Description=""Security Update"" InstalledOn="""" />
+                      <Update Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" IsInstalled=""1"" IsHidden=""0"" MsrcSeverity=""{update.Item3}"" MaxDownloadSize=""{update.Item2}""><KBArticleID>{update.Item2}</KBArticleID></Update>
+                      <UpdateHistoryEntry Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" Date=""{day}"" Operation=""1"" ResultCode=""2"" />"
+        Next
+        UI.WriteHost(host)
+    End Sub
+
+    Private Shared Function Shown(search As WULF3.frm_Search) As String()
+        Return search.dgv_Search.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible).Select(Function(row) CStr(row.Cells(0).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SearchFindsByKbIdAndByMonthRangeInOverwriteAndAppendMode()
+        UseRecentHost()
+        UI.Run(Sub()
+                   Dim main = UI.StartMain()
+                   UI.GetHistory(main)
+                   main.btn_Search.PerformClick()
+                   Dim search = WULF3.My.Forms.frm_Search
+                   Assert.True(search.Visible)
+                   Assert.Empty(Shown(search))
+
+                   Dim messages = UI.ExpectMessages(1)
+                   search.btn_Search.PerformClick()
+                   Assert.Equal("検索条件を入力してください。", messages.Single())
+
+                   search.txt_KB_ID.Text = "504000"
+                   Assert.Equal(3, Shown(search).Length)
+                   search.txt_KB_ID.Text = "5040002"
+                   Assert.Equal({"KB5040002"}, Shown(search))
+
+                   ' Months: item 24 is this month, item 23 one month ago, item 22 two months ago.
+                   search.cmb_YYYYMM_From.SelectedIndex = 23
+                   search.cmb_YYYYMM_To.SelectedIndex = 24
+                   search.btn_Search.PerformClick()
+                   Assert.Equal({"KB5040001", "KB5040002"}, Shown(search))
+
+                   search.cmb_YYYYMM_From.SelectedIndex = 22
+                   search.cmb_YYYYMM_To.SelectedIndex = 22
+                   search.btn_Search.PerformClick()
+                   Assert.Equal({"KB5040003"}, Shown(search))
+
+                   search.rbt_AppendWrite.Checked = True
+                   search.cmb_YYYYMM_From.SelectedIndex = 24
+                   search.cmb_YYYYMM_To.SelectedIndex = 24
+                   search.btn_Search.PerformClick()
+                   Assert.Equal({"KB5040001", "KB5040003"}, Shown(search))
+                   Assert.Equal("2 件、見つかりました。", search.lbl_Msg_Bottom.Text)
+
+                   search.Close()
+                   Using key = Registry.CurrentUser.OpenSubKey(UI.RegistryKey)
+                       Assert.Equal("AppendWrite", key.GetValue("dgv_Search_Mode"))
+                   End Using
+                   Assert.True(main.btn_Search.Enabled)
+               End Sub)
+    End Sub
+
+End Class
