@@ -53,14 +53,14 @@ Partial Class frm_CoffeeWare
         Me.lbl_msg.BackColor = System.Drawing.Color.Transparent
         Me.lbl_msg.Location = New System.Drawing.Point(20, 110)
         Me.lbl_msg.Name = "lbl_msg"
-        Me.lbl_msg.Size = New System.Drawing.Size(300, 60)
+        Me.lbl_msg.Size = New System.Drawing.Size(300, 70)
         Me.lbl_msg.TabIndex = 2
-        Me.lbl_msg.Text = "WULF3 は CoffeeWare です。自由にお使いいただけます。" & vbCrLf & "気に入っていただけたら、作者にコーヒーを一杯ごちそうしてください。"
+        Me.lbl_msg.Text = "WULF3 は CoffeeWare です。" & vbCrLf & "自由にお使いいただけます。" & vbCrLf & "作者へのコーヒー一杯は大歓迎です。"
         '
         'btn_Close
         '
         Me.btn_Close.BackColor = System.Drawing.Color.YellowGreen
-        Me.btn_Close.Location = New System.Drawing.Point(125, 180)
+        Me.btn_Close.Location = New System.Drawing.Point(125, 190)
         Me.btn_Close.Name = "btn_Close"
         Me.btn_Close.Size = New System.Drawing.Size(90, 30)
         Me.btn_Close.TabIndex = 3
@@ -72,7 +72,7 @@ Partial Class frm_CoffeeWare
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.Honeydew
-        Me.ClientSize = New System.Drawing.Size(340, 225)
+        Me.ClientSize = New System.Drawing.Size(340, 235)
         Me.Controls.Add(Me.btn_Close)
         Me.Controls.Add(Me.lbl_msg)
         Me.Controls.Add(Me.pct_Cake)

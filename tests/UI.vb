@@ -25,6 +25,10 @@ Friend Module UI
             uiThread.SetApartmentState(ApartmentState.STA)
             uiThread.IsBackground = True
             uiThread.Start()
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                                 Run(AddressOf CloseForms)
+                                                                 work.CompleteAdding()
+                                                             End Sub
         End If
         Dim failure As ExceptionDispatchInfo = Nothing
         Using done As New ManualResetEventSlim()
@@ -128,16 +132,21 @@ Friend Module UI
         Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "AppData", "Local", "WULF3")
     End Function
 
-    ''' <summary>
-    ''' Starts the main window as the program does. With firstRun, the registry key, the saved
-    ''' history and the row height of earlier starts are gone first.
-    ''' </summary>
-    Friend Function StartMain(Optional firstRun As Boolean = True) As WULF3.frm_Main
+    ''' <summary>Disposes the program's forms, as a new start of the program has none.</summary>
+    Private Sub CloseForms()
         For Each form In GetType(WULF3.My.MyProject.MyForms).GetProperties()
             If GetType(WULF3.My.MyProject.MyForms).GetField("m_" & form.Name).GetValue(WULF3.My.Forms) IsNot Nothing Then
                 form.SetValue(WULF3.My.Forms, Nothing)
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main window as the program does. With firstRun, the registry key, the saved
+    ''' history and the row height of earlier starts are gone first.
+    ''' </summary>
+    Friend Function StartMain(Optional firstRun As Boolean = True) As WULF3.frm_Main
+        CloseForms()
         If firstRun Then
             Registry.CurrentUser.DeleteSubKeyTree(RegistryKey, False)
             If IO.Directory.Exists(HistoryFolder()) Then IO.Directory.Delete(HistoryFolder(), True)
