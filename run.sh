@@ -2,6 +2,8 @@
 # WULF3 under Mono.
 #   bash run.sh test    installs what is missing, builds, and runs the tests under Xvfb
 #   bash run.sh start   builds and starts WULF3 on the stand-in Windows host of stubs/
+#   bash run.sh updateserver [port]   serves the stand-in update server of stubs/update-server
+#                       on 127.0.0.1 (default port 8080); start WULF3 with http_proxy pointing at it
 set -euo pipefail
 cd "$(dirname "$0")"
 
@@ -15,13 +17,12 @@ fi
 nuget="${NUGET_PACKAGES:-$HOME/.nuget/packages}"
 work=$(mktemp -d)
 trap 'rm -rf "$work"' EXIT
-# Mono's HKEY_LOCAL_MACHINE: a copy of the stand-in store, so that runs leave stubs/ untouched.
-cp -r stubs/registry "$work/registry"
-export MONO_IOMAP=all MONO_REGISTRY_PATH="$work/registry"
+# Mono's HKEY_LOCAL_MACHINE is the stand-in store (it only notes its boot time there).
+export MONO_IOMAP=all MONO_REGISTRY_PATH="$PWD/stubs/registry"
 
 case "${1:-}" in
   test)
-    dotnet build tests/WULF3.Tests.vbproj -nologo -v q
+    env -u http_proxy dotnet build tests/WULF3.Tests.vbproj -nologo -v q
     export HOME="$work/home"
     mkdir -p "$HOME"
     rc=0
@@ -34,9 +35,18 @@ print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors', 0)
 PY
     exit $rc ;;
   start)
-    dotnet build src/WULF3.vbproj -nologo -v q
+    env -u http_proxy dotnet build src/WULF3.vbproj -nologo -v q
     export WINDOWS_HOST="${WINDOWS_HOST:-$PWD/stubs/windows-host.xml}"
     if [ -n "${DISPLAY:-}" ]; then mono src/bin/Debug/net48/WULF3.exe; else xvfb-run -a mono src/bin/Debug/net48/WULF3.exe; fi ;;
+  updateserver)
+    # A proxied request for http://bravelor.example/x reaches python's server as the path
+    # http:/bravelor.example/x, so the site goes in that folder, with the WULF3.exe it offers.
+    env -u http_proxy dotnet build src/WULF3.vbproj -nologo -v q
+    site="$work/site/http:/bravelor.example"
+    mkdir -p "$site"
+    cp -r stubs/update-server/software "$site/"
+    cp src/bin/Debug/net48/WULF3.exe "$site/software/download/WULF3/"
+    /usr/bin/python3 -m http.server --bind 127.0.0.1 --directory "$work/site" "${2:-8080}" ;;
   *)
-    echo "usage: bash run.sh test|start" >&2; exit 2 ;;
+    echo "usage: bash run.sh test|start|updateserver [port]" >&2; exit 2 ;;
 esac

@@ -5,6 +5,7 @@ Partial Class frm_Main
     Friend WithEvents Item_5 As ToolStripMenuItem
     Friend WithEvents Item_6 As ToolStripMenuItem
     Friend WithEvents btn_OS_Info As Button
+    Friend WithEvents btn_LiveUpdate As Button
     Friend WithEvents WSH_00_KB_ID As DataGridViewTextBoxColumn
     Friend WithEvents WSH_01_InstalledOn As DataGridViewTextBoxColumn
     Friend WithEvents WSH_02_SB_ID As DataGridViewTextBoxColumn

@@ -102,6 +102,7 @@ Partial Public Class frm_Main
         btn_Manual.Location = New Point(btn_SendMail.Left - btn_SendMail.Width - 10, 6)
         btn_Settings.Location = New Point(btn_Manual.Left - btn_Manual.Width - 10, 6)
         btn_OS_Info.Location = New Point(btn_Settings.Left - btn_Settings.Width - 10, 6)
+        btn_LiveUpdate.Location = New Point(btn_OS_Info.Left - btn_OS_Info.Width - 10, 6)
 
         Me.ResumeLayout()
     End Sub

@@ -281,7 +281,7 @@ Partial Public Class frm_Main
             Process.Start("ms-settings:windowsupdate")
         End If
     End Sub
-    Private Sub btn_LiveUpdate_Click(sender As Object, e As EventArgs)
+    Private Sub btn_LiveUpdate_Click(sender As Object, e As EventArgs) Handles btn_LiveUpdate.Click
         frm_LiveUpdate.prc_Check_Connection()
 
         If frm_LiveUpdate.IsConnectedYes Then

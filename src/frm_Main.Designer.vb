@@ -59,6 +59,7 @@ Partial Class frm_Main
         Me.btn_CoffeeWare = New System.Windows.Forms.Button()
         Me.btn_WindowsUpdate = New System.Windows.Forms.Button()
         Me.btn_OS_Info = New System.Windows.Forms.Button()
+        Me.btn_LiveUpdate = New System.Windows.Forms.Button()
         Me.dgv_WSH = New System.Windows.Forms.DataGridView()
         Me.WSH_00_KB_ID = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.WSH_01_InstalledOn = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -548,6 +549,19 @@ Partial Class frm_Main
         Me.ToolTip1.SetToolTip(Me.btn_OS_Info, "Windows のバージョン、ビルド番号を表示します。")
         Me.btn_OS_Info.UseVisualStyleBackColor = False
         '
+        'btn_LiveUpdate
+        '
+        Me.btn_LiveUpdate.BackColor = System.Drawing.Color.White
+        Me.btn_LiveUpdate.Font = New System.Drawing.Font("Meiryo UI", 7.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.btn_LiveUpdate.Location = New System.Drawing.Point(1116, 11)
+        Me.btn_LiveUpdate.Margin = New System.Windows.Forms.Padding(6)
+        Me.btn_LiveUpdate.Name = "btn_LiveUpdate"
+        Me.btn_LiveUpdate.Size = New System.Drawing.Size(140, 58)
+        Me.btn_LiveUpdate.TabIndex = 0
+        Me.btn_LiveUpdate.Text = "LiveUpdate"
+        Me.ToolTip1.SetToolTip(Me.btn_LiveUpdate, "最新版があるかを確認し、アップデートします。")
+        Me.btn_LiveUpdate.UseVisualStyleBackColor = False
+        '
         'dgv_WSH
         '
         Me.dgv_WSH.AllowUserToAddRows = False
@@ -850,6 +864,7 @@ Partial Class frm_Main
         Me.pnl_Bottom.BackColor = System.Drawing.Color.WhiteSmoke
         Me.pnl_Bottom.Controls.Add(Me.btn_Manual)
         Me.pnl_Bottom.Controls.Add(Me.btn_OS_Info)
+        Me.pnl_Bottom.Controls.Add(Me.btn_LiveUpdate)
         Me.pnl_Bottom.Controls.Add(Me.btn_Settings)
         Me.pnl_Bottom.Controls.Add(Me.btn_SendMail)
         Me.pnl_Bottom.Controls.Add(Me.ProgressBar1)
