@@ -117,6 +117,8 @@ Partial Public Class frm_Main
 
         ' Values are stored as strings after a minimized close and as integers otherwise; both
         ' forms are converted here.
+        ' Mono centres the form after Load, which would undo the restored place.
+        Me.StartPosition = FormStartPosition.Manual
         Me.Left = regkey.GetValue("Location_Main_X")
         Me.Top = regkey.GetValue("Location_Main_Y")
         Me.Width = regkey.GetValue("Size_Main_W")

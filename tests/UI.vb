@@ -152,6 +152,8 @@ Friend Module UI
             If IO.Directory.Exists(HistoryFolder()) Then IO.Directory.Delete(HistoryFolder(), True)
             WULF3.My.Settings.dgv_row_height = 0
         End If
+        ' The pointer rests in the screen's corner, where no hover text of the window changes labels.
+        Cursor.Position = Drawing.Point.Empty
         WULF3.My.Forms.frm_Main.Show()
         Application.DoEvents()
         Return WULF3.My.Forms.frm_Main
