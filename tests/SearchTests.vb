@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 Public Class SearchTests
 
     ''' <summary>Three updates installed this month, one month ago and two months ago.</summary>
@@ -56,11 +54,14 @@ Public Class SearchTests
                    Assert.Equal({"KB5040001", "KB5040003"}, Shown(search))
                    Assert.Equal("2 件、見つかりました。", search.lbl_Msg_Bottom.Text)
 
+                   search.Bounds = New Drawing.Rectangle(20, 30, 800, 500)
                    search.Close()
-                   Using key = Registry.CurrentUser.OpenSubKey(UI.RegistryKey)
-                       Assert.Equal("AppendWrite", key.GetValue("dgv_Search_Mode"))
-                   End Using
                    Assert.True(main.btn_Search.Enabled)
+                   main.btn_Search.PerformClick()
+                   Assert.NotSame(search, WULF3.My.Forms.frm_Search)
+                   search = WULF3.My.Forms.frm_Search
+                   Assert.Equal(New Drawing.Rectangle(20, 30, 800, 500), search.Bounds)
+                   Assert.True(search.rbt_AppendWrite.Checked)
                End Sub)
     End Sub
 
