@@ -110,180 +110,75 @@ Namespace WUApiLib
     Friend Class Update
         Implements IUpdate, IInstallationBehavior
 
-        Private ReadOnly element As XElement
+        Public ReadOnly Property AutoSelectOnWebSites As Boolean Implements IUpdate.AutoSelectOnWebSites
+        Public ReadOnly Property CanRequireSource As Boolean Implements IUpdate.CanRequireSource
+        Public ReadOnly Property Deadline As Object Implements IUpdate.Deadline
+        Public ReadOnly Property DeploymentAction As Integer Implements IUpdate.DeploymentAction
+        Public ReadOnly Property Description As String Implements IUpdate.Description
+        Public ReadOnly Property DownloadPriority As Integer Implements IUpdate.DownloadPriority
+        Public ReadOnly Property EulaText As String Implements IUpdate.EulaText
+        Public ReadOnly Property HandlerID As String Implements IUpdate.HandlerID
+        Public ReadOnly Property InstallationBehavior As IInstallationBehavior Implements IUpdate.InstallationBehavior
+        Public ReadOnly Property RebootBehavior As Integer Implements IInstallationBehavior.RebootBehavior
+        Public ReadOnly Property IsBeta As Boolean Implements IUpdate.IsBeta
+        Public ReadOnly Property IsDownloaded As Boolean Implements IUpdate.IsDownloaded
+        Public ReadOnly Property IsHidden As Boolean Implements IUpdate.IsHidden
+        Public ReadOnly Property IsInstalled As Boolean Implements IUpdate.IsInstalled
+        Public ReadOnly Property IsMandatory As Boolean Implements IUpdate.IsMandatory
+        Public ReadOnly Property IsUninstallable As Boolean Implements IUpdate.IsUninstallable
+        Public ReadOnly Property KBArticleIDs As StringCollection Implements IUpdate.KBArticleIDs
+        Public ReadOnly Property Languages As StringCollection Implements IUpdate.Languages
+        Public ReadOnly Property LastDeploymentChangeTime As Date Implements IUpdate.LastDeploymentChangeTime
+        Public ReadOnly Property MaxDownloadSize As Decimal Implements IUpdate.MaxDownloadSize
+        Public ReadOnly Property MinDownloadSize As Decimal Implements IUpdate.MinDownloadSize
+        Public ReadOnly Property MoreInfoUrls As StringCollection Implements IUpdate.MoreInfoUrls
+        Public ReadOnly Property MsrcSeverity As String Implements IUpdate.MsrcSeverity
+        Public ReadOnly Property RecommendedCpuSpeed As Integer Implements IUpdate.RecommendedCpuSpeed
+        Public ReadOnly Property RecommendedHardDiskSpace As Integer Implements IUpdate.RecommendedHardDiskSpace
+        Public ReadOnly Property RecommendedMemory As Integer Implements IUpdate.RecommendedMemory
+        Public ReadOnly Property ReleaseNotes As String Implements IUpdate.ReleaseNotes
+        Public ReadOnly Property SecurityBulletinIDs As StringCollection Implements IUpdate.SecurityBulletinIDs
+        Public ReadOnly Property SupportUrl As String Implements IUpdate.SupportUrl
+        Public ReadOnly Property Title As String Implements IUpdate.Title
+        Public ReadOnly Property Type As Integer Implements IUpdate.Type
+        Public ReadOnly Property UninstallationNotes As String Implements IUpdate.UninstallationNotes
 
         Friend Sub New(element As XElement)
-            Me.element = element
+            Dim flag = Function(name As String) Host.Text(element, name) = "1"
+            Dim number = Function(name As String) Decimal.Parse(If(Host.Text(element, name), "0"), CultureInfo.InvariantCulture)
+            AutoSelectOnWebSites = flag("AutoSelectOnWebSites")
+            CanRequireSource = flag("CanRequireSource")
+            Deadline = Host.Text(element, "Deadline")
+            DeploymentAction = CInt(number("DeploymentAction"))
+            Description = Host.Text(element, "Description")
+            DownloadPriority = CInt(number("DownloadPriority"))
+            EulaText = Host.Text(element, "EulaText")
+            HandlerID = Host.Text(element, "HandlerID")
+            InstallationBehavior = Me
+            RebootBehavior = CInt(number("RebootBehavior"))
+            IsBeta = flag("IsBeta")
+            IsDownloaded = flag("IsDownloaded")
+            IsHidden = flag("IsHidden")
+            IsInstalled = flag("IsInstalled")
+            IsMandatory = flag("IsMandatory")
+            IsUninstallable = flag("IsUninstallable")
+            KBArticleIDs = New StringCollection(element, "KBArticleID")
+            Languages = New StringCollection(element, "Language")
+            LastDeploymentChangeTime = If(element.Attribute("LastDeploymentChangeTime") Is Nothing, Date.MinValue, CDate(element.Attribute("LastDeploymentChangeTime")))
+            MaxDownloadSize = number("MaxDownloadSize")
+            MinDownloadSize = number("MinDownloadSize")
+            MoreInfoUrls = New StringCollection(element, "MoreInfoUrl")
+            MsrcSeverity = Host.Text(element, "MsrcSeverity")
+            RecommendedCpuSpeed = CInt(number("RecommendedCpuSpeed"))
+            RecommendedHardDiskSpace = CInt(number("RecommendedHardDiskSpace"))
+            RecommendedMemory = CInt(number("RecommendedMemory"))
+            ReleaseNotes = Host.Text(element, "ReleaseNotes")
+            SecurityBulletinIDs = New StringCollection(element, "SecurityBulletinID")
+            SupportUrl = Host.Text(element, "SupportUrl")
+            Title = Host.Text(element, "Title")
+            Type = CInt(number("Type"))
+            UninstallationNotes = Host.Text(element, "UninstallationNotes")
         End Sub
-
-        Private Function Flag(name As String) As Boolean
-            Return Host.Text(element, name) = "1"
-        End Function
-
-        Private Function Number(name As String) As Decimal
-            Return Decimal.Parse(If(Host.Text(element, name), "0"), CultureInfo.InvariantCulture)
-        End Function
-
-        Public ReadOnly Property AutoSelectOnWebSites As Boolean Implements IUpdate.AutoSelectOnWebSites
-            Get
-                Return Flag("AutoSelectOnWebSites")
-            End Get
-        End Property
-        Public ReadOnly Property CanRequireSource As Boolean Implements IUpdate.CanRequireSource
-            Get
-                Return Flag("CanRequireSource")
-            End Get
-        End Property
-        Public ReadOnly Property Deadline As Object Implements IUpdate.Deadline
-            Get
-                Return Host.Text(element, "Deadline")
-            End Get
-        End Property
-        Public ReadOnly Property DeploymentAction As Integer Implements IUpdate.DeploymentAction
-            Get
-                Return CInt(Number("DeploymentAction"))
-            End Get
-        End Property
-        Public ReadOnly Property Description As String Implements IUpdate.Description
-            Get
-                Return Host.Text(element, "Description")
-            End Get
-        End Property
-        Public ReadOnly Property DownloadPriority As Integer Implements IUpdate.DownloadPriority
-            Get
-                Return CInt(Number("DownloadPriority"))
-            End Get
-        End Property
-        Public ReadOnly Property EulaText As String Implements IUpdate.EulaText
-            Get
-                Return Host.Text(element, "EulaText")
-            End Get
-        End Property
-        Public ReadOnly Property HandlerID As String Implements IUpdate.HandlerID
-            Get
-                Return Host.Text(element, "HandlerID")
-            End Get
-        End Property
-        Public ReadOnly Property InstallationBehavior As IInstallationBehavior Implements IUpdate.InstallationBehavior
-            Get
-                Return Me
-            End Get
-        End Property
-        Public ReadOnly Property RebootBehavior As Integer Implements IInstallationBehavior.RebootBehavior
-            Get
-                Return CInt(Number("RebootBehavior"))
-            End Get
-        End Property
-        Public ReadOnly Property IsBeta As Boolean Implements IUpdate.IsBeta
-            Get
-                Return Flag("IsBeta")
-            End Get
-        End Property
-        Public ReadOnly Property IsDownloaded As Boolean Implements IUpdate.IsDownloaded
-            Get
-                Return Flag("IsDownloaded")
-            End Get
-        End Property
-        Public ReadOnly Property IsHidden As Boolean Implements IUpdate.IsHidden
-            Get
-                Return Flag("IsHidden")
-            End Get
-        End Property
-        Public ReadOnly Property IsInstalled As Boolean Implements IUpdate.IsInstalled
-            Get
-                Return Flag("IsInstalled")
-            End Get
-        End Property
-        Public ReadOnly Property IsMandatory As Boolean Implements IUpdate.IsMandatory
-            Get
-                Return Flag("IsMandatory")
-            End Get
-        End Property
-        Public ReadOnly Property IsUninstallable As Boolean Implements IUpdate.IsUninstallable
-            Get
-                Return Flag("IsUninstallable")
-            End Get
-        End Property
-        Public ReadOnly Property KBArticleIDs As StringCollection Implements IUpdate.KBArticleIDs
-            Get
-                Return New StringCollection(element, "KBArticleID")
-            End Get
-        End Property
-        Public ReadOnly Property Languages As StringCollection Implements IUpdate.Languages
-            Get
-                Return New StringCollection(element, "Language")
-            End Get
-        End Property
-        Public ReadOnly Property LastDeploymentChangeTime As Date Implements IUpdate.LastDeploymentChangeTime
-            Get
-                Return If(element.Attribute("LastDeploymentChangeTime") Is Nothing, Date.MinValue, CDate(element.Attribute("LastDeploymentChangeTime")))
-            End Get
-        End Property
-        Public ReadOnly Property MaxDownloadSize As Decimal Implements IUpdate.MaxDownloadSize
-            Get
-                Return Number("MaxDownloadSize")
-            End Get
-        End Property
-        Public ReadOnly Property MinDownloadSize As Decimal Implements IUpdate.MinDownloadSize
-            Get
-                Return Number("MinDownloadSize")
-            End Get
-        End Property
-        Public ReadOnly Property MoreInfoUrls As StringCollection Implements IUpdate.MoreInfoUrls
-            Get
-                Return New StringCollection(element, "MoreInfoUrl")
-            End Get
-        End Property
-        Public ReadOnly Property MsrcSeverity As String Implements IUpdate.MsrcSeverity
-            Get
-                Return Host.Text(element, "MsrcSeverity")
-            End Get
-        End Property
-        Public ReadOnly Property RecommendedCpuSpeed As Integer Implements IUpdate.RecommendedCpuSpeed
-            Get
-                Return CInt(Number("RecommendedCpuSpeed"))
-            End Get
-        End Property
-        Public ReadOnly Property RecommendedHardDiskSpace As Integer Implements IUpdate.RecommendedHardDiskSpace
-            Get
-                Return CInt(Number("RecommendedHardDiskSpace"))
-            End Get
-        End Property
-        Public ReadOnly Property RecommendedMemory As Integer Implements IUpdate.RecommendedMemory
-            Get
-                Return CInt(Number("RecommendedMemory"))
-            End Get
-        End Property
-        Public ReadOnly Property ReleaseNotes As String Implements IUpdate.ReleaseNotes
-            Get
-                Return Host.Text(element, "ReleaseNotes")
-            End Get
-        End Property
-        Public ReadOnly Property SecurityBulletinIDs As StringCollection Implements IUpdate.SecurityBulletinIDs
-            Get
-                Return New StringCollection(element, "SecurityBulletinID")
-            End Get
-        End Property
-        Public ReadOnly Property SupportUrl As String Implements IUpdate.SupportUrl
-            Get
-                Return Host.Text(element, "SupportUrl")
-            End Get
-        End Property
-        Public ReadOnly Property Title As String Implements IUpdate.Title
-            Get
-                Return Host.Text(element, "Title")
-            End Get
-        End Property
-        Public ReadOnly Property Type As Integer Implements IUpdate.Type
-            Get
-                Return CInt(Number("Type"))
-            End Get
-        End Property
-        Public ReadOnly Property UninstallationNotes As String Implements IUpdate.UninstallationNotes
-            Get
-                Return Host.Text(element, "UninstallationNotes")
-            End Get
-        End Property
     End Class
 
     ''' <summary>An entry of the update history, read late-bound by the program.</summary>
