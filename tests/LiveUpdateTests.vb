@@ -10,17 +10,7 @@ Public Class LiveUpdateTests
         Dim root = IO.Path.Combine(IO.Path.GetTempPath(), "wulf3-update-" & Guid.NewGuid().ToString("N"))
         Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(root, "http:", "bravelor.example", "software", "download", "WULF3"))
         IO.File.WriteAllText(IO.Path.Combine(folder.FullName, "Version.txt"), version)
-        Dim server = Process.Start(New ProcessStartInfo("/usr/bin/python3", $"-m http.server --bind 127.0.0.1 --directory {root} 8765") With {.UseShellExecute = False, .RedirectStandardError = True})
-        For attempt = 1 To 50
-            Try
-                Using New Net.Sockets.TcpClient("127.0.0.1", 8765)
-                End Using
-                Exit For
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(200)
-            End Try
-        Next
-        Return server
+        Return UI.StartServer($"-m http.server --bind 127.0.0.1 --directory {root} 8765", 8765)
     End Function
 
     ''' <summary>Clicks LiveUpdate and closes its dialog, returning the dialog's message.</summary>

@@ -4,16 +4,7 @@ Public Class SendMailTests
     Public Sub AQuestionArrivesAtTheMailServerAndEmptyTextSendsNothing()
         UI.UseHost()
         ' The mail server of src/App.config: Debian's aiosmtpd, which prints what arrives.
-        Using server = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l localhost:2525") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            For attempt = 1 To 50
-                Try
-                    Using New Net.Sockets.TcpClient("localhost", 2525)
-                    End Using
-                    Exit For
-                Catch ex As Net.Sockets.SocketException
-                    Threading.Thread.Sleep(200)
-                End Try
-            Next
+        Using server = UI.StartServer("-u -m aiosmtpd -n -l localhost:2525", 2525)
             UI.Run(Sub()
                        Dim main = UI.StartMain()
                        Dim messages As List(Of String) = Nothing

@@ -128,6 +128,21 @@ Friend Module UI
         Environment.SetEnvironmentVariable("WINDOWS_HOST", file)
     End Sub
 
+    ''' <summary>Starts a server of Debian's python3 and waits until it takes connections on the port.</summary>
+    Friend Function StartServer(arguments As String, port As Integer) As Process
+        Dim server = Process.Start(New ProcessStartInfo("/usr/bin/python3", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        For attempt = 1 To 50
+            Try
+                Using New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(200)
+            End Try
+        Next
+        Return server
+    End Function
+
     Friend Function HistoryFolder() As String
         Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "AppData", "Local", "WULF3")
     End Function
