@@ -62,6 +62,7 @@ Public Class frm_LiveUpdate
     End Sub
 
     Public Sub prc_Compare_Version()
+        IsExistError = False
         Try
             client.DownloadFile(AppVersionURI, AppFolder & "\Version.txt")
         Catch e As Exception

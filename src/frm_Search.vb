@@ -327,7 +327,7 @@ Public Class frm_Search
             hitCnt = 0                                             '見つかった件数（hit 数）をゼロにする
             dgv_Search.SuspendLayout()
             For i = 0 To dgv_Search.RowCount - 1                 '行数だけ繰り返す（一行ずつチェックする）
-                If dgv_Search(2, i).Value.ToString.Contains(txt_SB_ID.Text) Then
+                If Convert.ToString(dgv_Search(2, i).Value).Contains(txt_SB_ID.Text) Then
                     dgv_Search.Rows(i).Visible = True
                     hitCnt += 1            '[txt_SB_ID]で検索した文字列と合致したなら hit カウントを１つ増やす
                 Else
@@ -636,6 +636,8 @@ Public Class frm_Search
             If rbt_OverWrite.Checked Then
                 cmb_YYYYMM_From.SelectedIndex = -1
                 cmb_YYYYMM_To.SelectedIndex = -1
+                str_yyyyMM_From = ""
+                str_yyyyMM_To = ""
             End If
             Dim pos As Point
             pos.X = btn_Search.Width \ 2

@@ -25,22 +25,9 @@ Public Class LiveUpdateTests
     End Function
 
     <Fact>
-    Public Sub LiveUpdateComparesTheServersVersionWithTheProgramsAndReportsAnUnreachableServer()
+    Public Sub LiveUpdateReportsAnUnreachableServerThenComparesTheServersVersionWithTheProgramsOnTheNextClicks()
         Environment.SetEnvironmentVariable("http_proxy", Proxy)
         UI.UseHost()
-        For Each test In {("3.0.0.1000", False, "最新版（Ver. 3.0.0.1000）をお使いです。"), ("3.0.0.1001", True, "アップデートできます。")}
-            Using server = Serve(test.Item1)
-                UI.Run(Sub()
-                           Dim message = LiveUpdate(UI.StartMain())
-                           Assert.Equal(test.Item2, WULF3.My.Forms.frm_LiveUpdate.IsExistNewVersion)
-                           Assert.False(WULF3.My.Forms.frm_LiveUpdate.IsExistError)
-                           Assert.StartsWith(test.Item3, message)
-                       End Sub)
-                server.Kill()
-                server.WaitForExit()
-            End Using
-        Next
-
         UI.Run(Sub()
                    Dim main = UI.StartMain()
                    Dim messages = UI.ExpectMessages(2)
@@ -49,6 +36,23 @@ Public Class LiveUpdateTests
                    Assert.StartsWith("サーバーからバージョン情報を取得できませんでした。", messages(1))
                    Assert.True(WULF3.My.Forms.frm_LiveUpdate.IsExistError)
                End Sub)
+
+        ' The same session: a check after a failed one starts with no error.
+        For Each test In {("3.0.0.1000", False, "最新版（Ver. 3.0.0.1000）をお使いです。"), ("3.0.0.1001", True, "アップデートできます。")}
+            Using server = Serve(test.Item1)
+                Try
+                    UI.Run(Sub()
+                               Dim message = LiveUpdate(WULF3.My.Forms.frm_Main)
+                               Assert.Equal(test.Item2, WULF3.My.Forms.frm_LiveUpdate.IsExistNewVersion)
+                               Assert.False(WULF3.My.Forms.frm_LiveUpdate.IsExistError)
+                               Assert.StartsWith(test.Item3, message)
+                           End Sub)
+                Finally
+                    server.Kill()
+                    server.WaitForExit()
+                End Try
+            End Using
+        Next
     End Sub
 
 End Class

@@ -1,12 +1,12 @@
 Public Class SearchTests
 
-    ''' <summary>Three updates installed this month, one month ago and two months ago.</summary>
+    ''' <summary>Three updates installed this month, one month ago and two months ago; the first has a bulletin.</summary>
     Private Shared Sub UseRecentHost()
         Dim host As String = ""
-        For Each update In {(0, "5040001", "Critical"), (1, "5040002", "Important"), (2, "5040003", "Important")}
+        For Each update In {(0, "5040001", "Critical", "MS24-001"), (1, "5040002", "Important", ""), (2, "5040003", "Important", "")}
             Dim day = Date.Today.AddMonths(-update.Item1).ToString("yyyy-MM-01T10:00:00")
             host &= $"<Win32_QuickFixEngineering HotFixID=""KB{update.Item2}"" Caption="""" Description=""Security Update"" InstalledOn="""" />
-                      <Update Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" IsInstalled=""1"" IsHidden=""0"" MsrcSeverity=""{update.Item3}"" MaxDownloadSize=""{update.Item2}""><KBArticleID>{update.Item2}</KBArticleID></Update>
+                      <Update Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" IsInstalled=""1"" IsHidden=""0"" MsrcSeverity=""{update.Item3}"" MaxDownloadSize=""{update.Item2}""><KBArticleID>{update.Item2}</KBArticleID><SecurityBulletinID>{update.Item4}</SecurityBulletinID></Update>
                       <UpdateHistoryEntry Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" Date=""{day}"" Operation=""1"" ResultCode=""2"" />"
         Next
         UI.WriteHost(host)
@@ -16,14 +16,20 @@ Public Class SearchTests
         Return search.dgv_Search.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible).Select(Function(row) CStr(row.Cells(0).Value)).ToArray()
     End Function
 
+    ''' <summary>Starts the program on the recent host, gets the history and opens 検索.</summary>
+    Private Shared Function OpenSearch() As WULF3.frm_Search
+        UseRecentHost()
+        Dim main = UI.StartMain()
+        UI.GetHistory(main)
+        main.btn_Search.PerformClick()
+        Return WULF3.My.Forms.frm_Search
+    End Function
+
     <Fact>
     Public Sub SearchFindsByKbIdAndByMonthRangeInOverwriteAndAppendMode()
-        UseRecentHost()
         UI.Run(Sub()
-                   Dim main = UI.StartMain()
-                   UI.GetHistory(main)
-                   main.btn_Search.PerformClick()
-                   Dim search = WULF3.My.Forms.frm_Search
+                   Dim search = OpenSearch()
+                   Dim main = WULF3.My.Forms.frm_Main
                    Assert.True(search.Visible)
                    Assert.Empty(Shown(search))
 
@@ -62,6 +68,33 @@ Public Class SearchTests
                    search = WULF3.My.Forms.frm_Search
                    Assert.Equal(New Drawing.Rectangle(20, 30, 800, 500), search.Bounds)
                    Assert.True(search.rbt_AppendWrite.Checked)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SbIdSearchStraightAfterGettingTheHistoryShowsOnlyTheBulletinsUpdate()
+        UI.Run(Sub()
+                   Dim search = OpenSearch()
+                   search.txt_KB_ID.Text = "504000"
+                   search.txt_SB_ID.Text = "MS24"
+                   Assert.Equal({"KB5040001"}, Shown(search))
+                   Assert.StartsWith("1 件、見つかりました。", search.lbl_Msg_Bottom.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SeveritySearchRunsAfterAReversedMonthRangeWasRefused()
+        UI.Run(Sub()
+                   Dim search = OpenSearch()
+                   search.cmb_YYYYMM_From.SelectedIndex = 24
+                   search.cmb_YYYYMM_To.SelectedIndex = 22
+                   Dim messages = UI.ExpectMessages(1)
+                   search.btn_Search.PerformClick()
+                   Assert.Equal("年月の大小関係が間違っています。", messages.Single())
+
+                   search.cmb_Severity.Text = "Critical"
+                   search.btn_Search.PerformClick()
+                   Assert.Equal({"KB5040001"}, Shown(search))
                End Sub)
     End Sub
 
