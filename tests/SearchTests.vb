@@ -12,10 +12,6 @@ Public Class SearchTests
         UI.WriteHost(host)
     End Sub
 
-    Private Shared Function Shown(search As WULF3.frm_Search) As String()
-        Return search.dgv_Search.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible).Select(Function(row) CStr(row.Cells(0).Value)).ToArray()
-    End Function
-
     ''' <summary>Starts the program on the recent host, gets the history and opens 検索.</summary>
     Private Shared Function OpenSearch() As WULF3.frm_Search
         UseRecentHost()
@@ -31,33 +27,33 @@ Public Class SearchTests
                    Dim search = OpenSearch()
                    Dim main = WULF3.My.Forms.frm_Main
                    Assert.True(search.Visible)
-                   Assert.Empty(Shown(search))
+                   Assert.Empty(UI.Shown(search.dgv_Search))
 
                    Dim messages = UI.ExpectMessages(1)
                    search.btn_Search.PerformClick()
                    Assert.Equal("検索条件を入力してください。", messages.Single())
 
                    search.txt_KB_ID.Text = "504000"
-                   Assert.Equal(3, Shown(search).Length)
+                   Assert.Equal(3, UI.Shown(search.dgv_Search).Length)
                    search.txt_KB_ID.Text = "5040002"
-                   Assert.Equal({"KB5040002"}, Shown(search))
+                   Assert.Equal({"KB5040002"}, UI.Shown(search.dgv_Search))
 
                    ' Months: item 24 is this month, item 23 one month ago, item 22 two months ago.
                    search.cmb_YYYYMM_From.SelectedIndex = 23
                    search.cmb_YYYYMM_To.SelectedIndex = 24
                    search.btn_Search.PerformClick()
-                   Assert.Equal({"KB5040001", "KB5040002"}, Shown(search))
+                   Assert.Equal({"KB5040001", "KB5040002"}, UI.Shown(search.dgv_Search))
 
                    search.cmb_YYYYMM_From.SelectedIndex = 22
                    search.cmb_YYYYMM_To.SelectedIndex = 22
                    search.btn_Search.PerformClick()
-                   Assert.Equal({"KB5040003"}, Shown(search))
+                   Assert.Equal({"KB5040003"}, UI.Shown(search.dgv_Search))
 
                    search.rbt_AppendWrite.Checked = True
                    search.cmb_YYYYMM_From.SelectedIndex = 24
                    search.cmb_YYYYMM_To.SelectedIndex = 24
                    search.btn_Search.PerformClick()
-                   Assert.Equal({"KB5040001", "KB5040003"}, Shown(search))
+                   Assert.Equal({"KB5040001", "KB5040003"}, UI.Shown(search.dgv_Search))
                    Assert.Equal("2 件、見つかりました。", search.lbl_Msg_Bottom.Text)
 
                    search.Bounds = New Drawing.Rectangle(20, 30, 800, 500)
@@ -77,7 +73,7 @@ Public Class SearchTests
                    Dim search = OpenSearch()
                    search.txt_KB_ID.Text = "504000"
                    search.txt_SB_ID.Text = "MS24"
-                   Assert.Equal({"KB5040001"}, Shown(search))
+                   Assert.Equal({"KB5040001"}, UI.Shown(search.dgv_Search))
                    Assert.StartsWith("1 件、見つかりました。", search.lbl_Msg_Bottom.Text)
                End Sub)
     End Sub
@@ -94,7 +90,7 @@ Public Class SearchTests
 
                    search.cmb_Severity.Text = "Critical"
                    search.btn_Search.PerformClick()
-                   Assert.Equal({"KB5040001"}, Shown(search))
+                   Assert.Equal({"KB5040001"}, UI.Shown(search.dgv_Search))
                End Sub)
     End Sub
 

@@ -120,6 +120,11 @@ Friend Module UI
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) Convert.ToString(row.Cells(index).Value)).ToArray()
     End Function
 
+    ''' <summary>The KB IDs of a grid's shown rows.</summary>
+    Friend Function Shown(grid As DataGridView) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible).Select(Function(row) CStr(row.Cells(0).Value)).ToArray()
+    End Function
+
     ''' <summary>Writes a host file of these elements (with the OS of host.xml) and points the stand-in at it.</summary>
     Friend Sub WriteHost(elements As String)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "wulf3-test-host.xml")

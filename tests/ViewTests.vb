@@ -9,12 +9,11 @@ Public Class ViewTests
                    Dim main = UI.StartMain()
                    UI.GetHistory(main)
                    main.chk_Hidden_WinDefender.Checked = True
-                   Dim visible = Function() main.dgv_WSH.Rows.Cast(Of DataGridViewRow)().Where(Function(row) row.Visible).Select(Function(row) CStr(row.Cells(0).Value))
-                   Assert.Equal({"KB890830", "KB5031356", "KB5002400", "KB5030211", "KB5029709", "KB4023057", "KB4577586"}, visible())
+                   Assert.Equal({"KB890830", "KB5031356", "KB5002400", "KB5030211", "KB5029709", "KB4023057", "KB4577586"}, UI.Shown(main.dgv_WSH))
                    Assert.Equal("（2 件は非表示）", main.lbl_Top_HiddenCount.Text)
                    Assert.EndsWith("（9 件。　このうち 2 件は非表示）", main.lbl_Msg_Bottom.Text)
                    main.chk_Hidden_WinDefender.Checked = False
-                   Assert.Equal(9, visible().Count())
+                   Assert.Equal(9, UI.Shown(main.dgv_WSH).Length)
                    Assert.Equal("", main.lbl_Top_HiddenCount.Text)
                End Sub)
     End Sub
