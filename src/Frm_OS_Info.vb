@@ -32,6 +32,7 @@ Public Class frm_OS_Info
         If Not reg.GetValue("ReleaseId") Is Nothing Then
             winVerId = reg.GetValue("ReleaseId").ToString()
         End If
+        reg.Close()
 
         Dim clsMng As New ManagementClass("Win32_OperatingSystem")
         Dim objMco As ManagementObjectCollection = clsMng.GetInstances()
@@ -42,11 +43,11 @@ Public Class frm_OS_Info
 
             osCaption = CStr(oInfo("Caption"))
 
-            ' This reads the pointer size of the running process: 4 bytes adds 32-bit, 8 adds
-            ' 64-bit.
-            If IntPtr.Size = 4 Then
+            ' The operating system's architecture, not the running process's: a 32-bit process
+            ' on a 64-bit Windows still adds 64-bit.
+            If Not Environment.Is64BitOperatingSystem Then
                 osCaption &= "　（32-bit）"
-            ElseIf IntPtr.Size = 8 Then
+            Else
                 osCaption &= "　（64-bit）"
             End If
 

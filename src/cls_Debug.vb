@@ -67,13 +67,16 @@ Public Class cls_Debug
             Debug.WriteLine("IsInstalled = " & oUpdate.IsInstalled)
             Debug.WriteLine("IsMandatory = " & oUpdate.IsMandatory)
             Debug.WriteLine("IsUninstallable = " & oUpdate.IsUninstallable)
-            ' Only the first KB article ID is written here, and only the first info URL below.
-            Debug.WriteLine("KBArticleIDs = " & oUpdate.KBArticleIDs(0))
-            Debug.WriteLine("Languages = " & oUpdate.Languages.ToString())
+            ' Only the first KB article ID is written here, and only the first info URL below, each
+            ' only when there is one.
+            If oUpdate.KBArticleIDs.Count > 0 Then Debug.WriteLine("KBArticleIDs = " & oUpdate.KBArticleIDs(0))
+            For Each language As Object In oUpdate.Languages
+                Debug.WriteLine("Languages = " & language)
+            Next
             Debug.WriteLine("LastDeploymentChangeTime = " & oUpdate.LastDeploymentChangeTime)
             Debug.WriteLine("MaxDownloadSize = " & oUpdate.MaxDownloadSize)
             Debug.WriteLine("MinDownloadSize = " & oUpdate.MinDownloadSize)
-            Debug.WriteLine("MoreInfoUrls = " & oUpdate.MoreInfoUrls(0))
+            If oUpdate.MoreInfoUrls.Count > 0 Then Debug.WriteLine("MoreInfoUrls = " & oUpdate.MoreInfoUrls(0))
             Debug.WriteLine("MsrcSeverity = " & oUpdate.MsrcSeverity)
             Debug.WriteLine("RecommendedCpuSpeed = " & oUpdate.RecommendedCpuSpeed)
             Debug.WriteLine("RecommendedHardDiskSpace = " & oUpdate.RecommendedHardDiskSpace)
@@ -149,11 +152,11 @@ Public Class cls_Debug
                         intData = intR
                         For intC As Integer = 0 To frm_Main.dgv_WUA.ColumnCount - 1
                             intCol = intC
-                            ' A DBNull cell becomes an empty field.
+                            ' A DBNull or empty cell becomes an empty field.
                             If IsDBNull(frm_Main.dgv_WUA.Item(intC, intR).Value) Then
                                 .cellData = ""
                             Else
-                                .cellData = frm_Main.dgv_WUA.Item(intC, intR).Value.ToString()
+                                .cellData = Convert.ToString(frm_Main.dgv_WUA.Item(intC, intR).Value)
                             End If
                             ' Fields are not quoted, so commas are removed to keep the columns
                             ' aligned. For example, "1,024 KB" is written as "1024 KB".
@@ -171,6 +174,7 @@ Public Class cls_Debug
                     .TextFile.Close()
                     .TextFile.Dispose()
                 Catch ex As Exception
+                    .TextFile.Close()
                     MessageBox.Show("② ■■ 例外発生：デバッグ用" & vbCr &
                                     "［frm_Export］prc_Export_WUA_to_CSV：" & vbCr _
                                   & "行=" & intData.ToString() & ",  列名=" & frm_Main.dgv_WUA.Columns(intCol).Name & "：" & vbCr _

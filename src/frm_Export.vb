@@ -384,8 +384,8 @@ Public Class frm_Export
         TextFile.WriteLine("<meta http-equiv=""Content-Language"" ")
         TextFile.WriteLine("content=""ja"">")
         TextFile.WriteLine("<meta http-equiv=""Content-Type"" ")
-        TextFile.WriteLine("<meta name=""author"" content=""prilavo (bravelor)"" ")
         TextFile.WriteLine("content=""text/html;charset=UTF-8"">")
+        TextFile.WriteLine("<meta name=""author"" content=""prilavo (bravelor)"">")
         '***TITLE(必要に応じて変更してください)
         TextFile.WriteLine("<title>WULF3 (Windows Update List & File) by Bravelor</title>")
         TextFile.WriteLine("</head>")
@@ -511,6 +511,7 @@ Public Class frm_Export
             regkey0.SetValue("SelectedPath", mySelectedPath)
             regkey0.Close()
         End With
+        regkey.Close()
     End Sub
 #End Region
 

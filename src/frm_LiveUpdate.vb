@@ -40,7 +40,9 @@ Public Class frm_LiveUpdate
         ' インターネット接続可能な場合　フラグ値　IsConnectedYes = TURE
         If IsConnectedYes = True Then
             Call prc_Compare_Version()
-            If IsExistNewVersion = True Then  '最新版が存在する場合
+            If IsExistError = True Then
+                lbl_msg.Text = "サーバーからバージョン情報を取得できませんでした。"
+            ElseIf IsExistNewVersion = True Then  '最新版が存在する場合
                 lbl_msg.Text = "アップデートできます。" & Chr(13) & "［実行］ボタンをクリックしてください。"
                 lbl_Version.Text = "現在 ver. " & AppVersionPC & Chr(13) & "最新 ver. " & str_Server_Version
                 btn_Close.BackColor = Color.Gainsboro
@@ -110,6 +112,8 @@ Public Class frm_LiveUpdate
             MessageBox.Show("最新版をダウンロードできませんでした。" & Chr(13) _
                             & "北窓舎にご連絡ください。" & Chr(13) _
                             & ex.Message)
+            If File.Exists(AppFolder & "\WULF3.exe") Then File.Delete(AppFolder & "\WULF3.exe")
+            My.Computer.FileSystem.RenameFile(AppFolder & "\WULF3_Old.exe", "WULF3.exe")  '旧バージョンを戻す
             IsExistError = True
             Exit Sub
         End Try
@@ -145,7 +149,7 @@ Public Class frm_LiveUpdate
                     Threading.Thread.Sleep(1000)
                     If fnc_IsInternetConnected() = True Then IsConnectedYes = True 'インターネット接続されている場合
                 Else
-                    IsConnectedYes = True
+                    IsConnectedYes = False
                     Exit Do
                 End If
             Loop

@@ -363,9 +363,6 @@ Partial Public Class frm_Main
         ProgressBar1.Style = ProgressBarStyle.Marquee
         ProgressBar1.MarqueeAnimationSpeed = 20
         ProgressBar1.Visible = True
-        ' Repaint now, because prc_Store_WMI runs next on the UI thread and blocks painting until
-        ' it returns.
-        Me.Refresh()
         ' An empty ElapseTime means no earlier run was recorded, so the previous-duration text is
         ' left out.
         If ElapseTime = "" Then
@@ -378,6 +375,9 @@ Partial Public Class frm_Main
         Else
             lbl_Msg_Bottom.Location = New Point(ProgressBar1.Width + 40, 8)
         End If
+        ' Repaint now, because prc_Store_WMI runs next on the UI thread and blocks painting until
+        ' it returns.
+        Me.Refresh()
     End Sub
 
     Private Sub prc_History_After()
@@ -468,7 +468,7 @@ Partial Public Class frm_Main
             UpdateSearchResult = UpdateSearcher.Search("IsInstalled=1 and IsHidden=0")   ' ★★★
         Catch ex As Exception
             MessageBox.Show("［frm_Main］BackgroundWorker1_Dowork " & vbCr & ex.Message)
-            ProgressBar1.Visible = False
+            Me.Invoke(Sub() ProgressBar1.Visible = False)
             Environment.Exit(0)
         Finally
             ' Runs on success and on failure alike, so the UI thread's wait loop always gets
@@ -518,7 +518,7 @@ Partial Public Class frm_Main
                 dgv_WUA.Item(5, WUA_Row).Value = iUpdate.MaxDownloadSize
 
                 updItemName = "6. MoreInfoUrls"
-                If Not iUpdate.MoreInfoUrls.Count > -1 Then
+                If iUpdate.MoreInfoUrls.Count > 0 Then
                     dgv_WUA.Item(6, WUA_Row).Value = iUpdate.MoreInfoUrls(0)
                 Else
                     dgv_WUA.Item(6, WUA_Row).Value = ""

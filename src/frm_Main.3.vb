@@ -238,7 +238,7 @@ Partial Public Class frm_Main
                 Dim str1 As Integer
                 str1 = myTitle.IndexOf(" KB")
                 ' Accepts " KB" only when six digits follow it.
-                If IsNumeric(myTitle.Substring(str1 + 3, 6)) = True Then
+                If myTitle.Length >= str1 + 9 AndAlso IsNumeric(myTitle.Substring(str1 + 3, 6)) = True Then
                     startPos = myTitle.IndexOf(" KB") + 3
                     Call prc_Get_KB_Numeric()
                     KB_ID = "KB" + kbNumeric
@@ -250,7 +250,7 @@ Partial Public Class frm_Main
             If myTitle.Contains("KB ") = True Then
                 Dim str1 As Integer
                 str1 = myTitle.IndexOf("KB ")
-                If IsNumeric(myTitle.Substring(str1 + 3, 6)) = True Then
+                If myTitle.Length >= str1 + 9 AndAlso IsNumeric(myTitle.Substring(str1 + 3, 6)) = True Then
                     startPos = myTitle.IndexOf("KB ") + 3
                     Call prc_Get_KB_Numeric()
                     KB_ID = "KB" + kbNumeric
@@ -327,7 +327,7 @@ Partial Public Class frm_Main
                         If DateTime.TryParse(dgv_WSH(8, WSH_Row).Value, d) = True Then
                             dgv_WSH(1, WSH_Row).Value = Format(dgv_WSH(8, WSH_Row).Value, "yyyy/MM/dd (ddd)")
                         Else
-                            dgv_WSH(1, WSH_Row).Value = Format(dgv_WMI(4, WMI_Row).Value & "00:00:00", "yyyy/MM/dd (ddd)")
+                            dgv_WSH(1, WSH_Row).Value = dgv_WMI(4, WMI_Row).Value    ' prc_Adjust_Fill_Date formats it
                         End If
 
 
@@ -367,8 +367,8 @@ Partial Public Class frm_Main
                     dgv_WSH.Rows.Add()
                     Dim next_row As Integer = dgv_WSH.Rows.Count - 1
                     dgv_WSH(0, next_row).Value = dgv_WMI(0, WMI_Row).Value
-                    ' The raw WMI date is copied without the formatting applied in
-                    ' prc_Get_from_WMI.
+                    ' The raw WMI date is copied, as in prc_Get_from_WMI; prc_Adjust_Fill_Date
+                    ' formats it.
                     dgv_WSH(1, next_row).Value = dgv_WMI(4, WMI_Row).Value
                     dgv_WSH(2, next_row).Value = ""
                     dgv_WSH(3, next_row).Value = dgv_WMI(2, WMI_Row).Value

@@ -34,10 +34,12 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub dgv_WSH_MouseLeave(sender As Object, e As EventArgs) Handles dgv_WSH.MouseLeave
-        ' Same guard as on enter: while background work runs, both labels are left as they are.
-        If Not is_BGWorker_Running Then
+        ' While background work runs, both labels are left as they are. Only a text that enter
+        ' saved is put back, and only once.
+        If Not is_BGWorker_Running AndAlso savedMsg IsNot Nothing Then
             lbl_Msg_Top.Text = ""
             lbl_Msg_Bottom.Text = savedMsg
+            savedMsg = Nothing
         End If
     End Sub
 

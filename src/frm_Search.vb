@@ -57,8 +57,8 @@ Public Class frm_Search
             Me.Top = CInt(frm_Main.regkey.GetValue("Location_Search_Y"))        'Y座標の記録があったなら、復元する
             Me.Width = CInt(frm_Main.regkey.GetValue("Size_Search_W"))          '画面幅の記録があったなら、復元する
             Me.Height = CInt(frm_Main.regkey.GetValue("Size_Search_H"))         '画面高さの記録があったなら、復元する
-            frm_Main.regkey.Close()                                             'レジストリを閉じる
         End If
+        frm_Main.regkey.Close()                                                 'レジストリを閉じる
         is_Ignore_Event = False
         ' Rows are loaded last, after the flag is off, from the main window's grid.
         Call prc_Store_dgv_Search()
@@ -421,8 +421,8 @@ Public Class frm_Search
             Case 3 'Severity 指定の場合
                 For i = 0 To dgv_Search.RowCount - 1                     '行数分 繰り返す（一行ずつチェックする）
                     ' "(none)" matches rows whose Severity is DBNull or empty; with late-bound =,
-                    ' a Nothing value also equals "". In this branch, rows that do have a severity
-                    ' keep their current visibility in either mode.
+                    ' a Nothing value also equals "". Rows that do have a severity follow the same
+                    ' append rule as below.
                     If cmb_Severity.Text = cons_Severity_None Then
                         '"(none)" が選択された場合
                         If IsDBNull(dgv_Search(3, i).Value) OrElse
@@ -430,11 +430,15 @@ Public Class frm_Search
 
                             hitCnt += 1
                             dgv_Search.Rows(i).Visible = True
+                        ElseIf rbt_AppendWrite.Checked AndAlso dgv_Search.Rows(i).Visible = Visible Then
+                            hitCnt += 1
+                        Else
+                            dgv_Search.Rows(i).Visible = False
                         End If
                     Else
                         '"(none)" 以外が選択された場合
                         '検索に合致するとき
-                        If dgv_Search(3, i).Value = cmb_Severity.Text Then    '選択されたSeverityと一致するなら
+                        If Not IsDBNull(dgv_Search(3, i).Value) AndAlso dgv_Search(3, i).Value = cmb_Severity.Text Then    '選択されたSeverityと一致するなら
                             hitCnt += 1                                       'いくつヒットしたか、カウントする
                             dgv_Search.Rows(i).Visible = True          '表示する
                         Else

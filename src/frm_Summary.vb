@@ -129,8 +129,8 @@ Public Class frm_Summary
             totalSize += CLng(dgv_Work(1, Row).Value)
             totalCount += 1
         Next
-        ' Emits the last month's group, which no later break would flush.
-        Call prc_Break_Process()
+        ' Emits the last month's group, which no later break would flush; with no month, none.
+        If wk年月 <> "" Then Call prc_Break_Process()
 
     End Sub
     Private Sub prc_Break_Process()
@@ -139,8 +139,8 @@ Public Class frm_Summary
         summaryRow = dgv_Summary.RowCount - 1
         dgv_Summary(0, summaryRow).Value = wk年月
         dgv_Summary(1, summaryRow).Value = totalCount
-        ' 1234567 shows as "1,234,567.0".
-        dgv_Summary(2, summaryRow).Value = Format(totalSize, "#,##0.0")
+        ' Bytes shown in KB: 1234567 shows as "1,205.6".
+        dgv_Summary(2, summaryRow).Value = Format(totalSize / 1024, "#,##0.0")
 
     End Sub
 

@@ -16,6 +16,7 @@ Public Class HistoryTests
                    Assert.Equal("2023-08 Windows 10 Version 22H2 の累積更新プログラムのプレビュー (KB5029709)", grid(4, 6).Value)
                    Assert.Equal("https://support.microsoft.com/help/5031356", grid(6, 1).Value)
                    Assert.Equal("https://support.microsoft.com/kb/5002400", grid(6, 4).Value)
+                   Assert.Equal("https://support.microsoft.com/help/4023057", grid(6, 7).Value)
                    Assert.Equal({"63,457,280", "834,512,896", "2,097,152", "2,097,152", "", "812,345,678", "", "4,096", ""}, UI.Column(grid, 7))
                    Assert.Equal("000000834512896", grid(16, 1).Value)
                    Assert.Equal({"1", "2", "3", "4", "5", "6", "7", "8", "9"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CStr(row.HeaderCell.Value)))

@@ -1,15 +1,19 @@
 Public Class SearchTests
 
-    ''' <summary>Three updates installed this month, one month ago and two months ago; the first has a bulletin.</summary>
+    ''' <summary>
+    ''' Three updates installed this month, one month ago and two months ago; the first has a
+    ''' bulletin, the last no severity. An older update that the history lacks has no WMI description (null).
+    ''' </summary>
     Private Shared Sub UseRecentHost()
         Dim host As String = ""
-        For Each update In {(0, "5040001", "Critical", "MS24-001"), (1, "5040002", "Important", ""), (2, "5040003", "Important", "")}
+        For Each update In {(0, "5040001", "Critical", "MS24-001"), (1, "5040002", "Important", ""), (2, "5040003", "", "")}
             Dim day = Date.Today.AddMonths(-update.Item1).ToString("yyyy-MM-01T10:00:00")
             host &= $"<Win32_QuickFixEngineering HotFixID=""KB{update.Item2}"" Caption="""" Description=""Security Update"" InstalledOn="""" />
                       <Update Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" IsInstalled=""1"" IsHidden=""0"" MsrcSeverity=""{update.Item3}"" MaxDownloadSize=""{update.Item2}""><KBArticleID>{update.Item2}</KBArticleID><SecurityBulletinID>{update.Item4}</SecurityBulletinID></Update>
                       <UpdateHistoryEntry Title=""更新プログラム (KB{update.Item2})"" Description=""更新"" Date=""{day}"" Operation=""1"" ResultCode=""2"" />"
         Next
-        UI.WriteHost(host)
+        UI.WriteHost(host & "<Win32_QuickFixEngineering HotFixID=""KB4000001"" Caption="""" InstalledOn=""1/15/2020"" />
+                            <Update Title=""古い更新プログラム (KB4000001)"" IsInstalled=""1"" IsHidden=""0"" MaxDownloadSize=""1""><KBArticleID>4000001</KBArticleID></Update>")
     End Sub
 
     ''' <summary>Starts the program on the recent host, gets the history and opens 検索.</summary>
@@ -79,7 +83,7 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub SeveritySearchRunsAfterAReversedMonthRangeWasRefused()
+    Public Sub SeveritySearchRunsAfterAReversedMonthRangeWasRefusedAndOverwritesTheShownRows()
         UI.Run(Sub()
                    Dim search = OpenSearch()
                    search.cmb_YYYYMM_From.SelectedIndex = 24
@@ -91,6 +95,12 @@ Public Class SearchTests
                    search.cmb_Severity.Text = "Critical"
                    search.btn_Search.PerformClick()
                    Assert.Equal({"KB5040001"}, UI.Shown(search.dgv_Search))
+
+                   ' Overwrite: the shown row gives way to the rows with no severity.
+                   search.cmb_Severity.Text = "(none)"
+                   search.btn_Search.PerformClick()
+                   Assert.Equal({"KB5040003", "KB4000001"}, UI.Shown(search.dgv_Search))
+                   Assert.Equal("2 件、見つかりました。", search.lbl_Msg_Bottom.Text)
                End Sub)
     End Sub
 

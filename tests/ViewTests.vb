@@ -30,7 +30,7 @@ Public Class ViewTests
                    Assert.Equal("非表示", main.btn_Show_Summary.Text)
                    Assert.Equal({"2021年02月", "2022年05月", "2023年08月", "2023年09月", "2023年10月"}, UI.Column(summary.dgv_Summary, 0))
                    Assert.Equal({"1", "1", "1", "2", "4"}, UI.Column(summary.dgv_Summary, 1))
-                   Assert.Equal({"0.0", "4,096.0", "0.0", "812,345,678.0", "902,164,480.0"}, UI.Column(summary.dgv_Summary, 2))
+                   Assert.Equal({"0.0", "4.0", "0.0", "793,306.3", "881,020.0"}, UI.Column(summary.dgv_Summary, 2))
                    main.btn_Show_Summary.PerformClick()
                    Assert.False(summary.Visible)
                    Assert.Equal("集計", main.btn_Show_Summary.Text)

@@ -18,25 +18,29 @@ Namespace WbemScripting
         End Function
     End Class
 
-    ''' <summary>A Win32_QuickFixEngineering instance.</summary>
+    ''' <summary>A Win32_QuickFixEngineering instance; a property the host file leaves out is null (DBNull).</summary>
     Public Class SWbemObject
-        Public ReadOnly Property HotFixID As String
-        Public ReadOnly Property Caption As String
-        Public ReadOnly Property Description As String
-        Public ReadOnly Property ServicePackInEffect As String
-        Public ReadOnly Property InstalledOn As String
-        Public ReadOnly Property InstalledBy As String
-        Public ReadOnly Property Status As String
+        Public ReadOnly Property HotFixID As Object
+        Public ReadOnly Property Caption As Object
+        Public ReadOnly Property Description As Object
+        Public ReadOnly Property ServicePackInEffect As Object
+        Public ReadOnly Property InstalledOn As Object
+        Public ReadOnly Property InstalledBy As Object
+        Public ReadOnly Property Status As Object
 
         Friend Sub New(element As XElement)
-            HotFixID = Host.Text(element, "HotFixID")
-            Caption = Host.Text(element, "Caption")
-            Description = Host.Text(element, "Description")
-            ServicePackInEffect = Host.Text(element, "ServicePackInEffect")
-            InstalledOn = If(Host.Text(element, "InstalledOn"), "")
-            InstalledBy = Host.Text(element, "InstalledBy")
-            Status = Host.Text(element, "Status")
+            HotFixID = Value(element, "HotFixID")
+            Caption = Value(element, "Caption")
+            Description = Value(element, "Description")
+            ServicePackInEffect = Value(element, "ServicePackInEffect")
+            InstalledOn = Value(element, "InstalledOn")
+            InstalledBy = Value(element, "InstalledBy")
+            Status = Value(element, "Status")
         End Sub
+
+        Private Shared Function Value(element As XElement, name As String) As Object
+            Return If(CObj(Host.Text(element, name)), DBNull.Value)
+        End Function
     End Class
 
 End Namespace
