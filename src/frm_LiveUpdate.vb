@@ -109,11 +109,11 @@ Public Class frm_LiveUpdate
         Try
             client.DownloadFile(AppDownloadURI, AppFolder & "\WULF3.exe")
         Catch ex As Exception
+            If File.Exists(AppFolder & "\WULF3.exe") Then File.Delete(AppFolder & "\WULF3.exe")
+            My.Computer.FileSystem.RenameFile(AppFolder & "\WULF3_Old.exe", "WULF3.exe")  '旧バージョンを戻す
             MessageBox.Show("最新版をダウンロードできませんでした。" & Chr(13) _
                             & "北窓舎にご連絡ください。" & Chr(13) _
                             & ex.Message)
-            If File.Exists(AppFolder & "\WULF3.exe") Then File.Delete(AppFolder & "\WULF3.exe")
-            My.Computer.FileSystem.RenameFile(AppFolder & "\WULF3_Old.exe", "WULF3.exe")  '旧バージョンを戻す
             IsExistError = True
             Exit Sub
         End Try

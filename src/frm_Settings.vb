@@ -18,8 +18,8 @@ Public Class frm_Settings
 
     Private Sub frm_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call prc_Check_Desktop_Shortcut()
-        ' Only the history checkbox is loaded. The column checkbox keeps its designer default of
-        ' checked.
+        ' Only the history checkbox is loaded. The column checkbox keeps the state that
+        ' cls_ContextMenu.prc_Get_Registry_Column_Status read from the registry at start.
         If frm_Main.is_Save_History = True Then
             chk_Save_History.Checked = True
         Else
