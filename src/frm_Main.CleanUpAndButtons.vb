@@ -1,24 +1,5 @@
 Option Compare Text
 
-Imports System.ComponentModel
-Imports WUApiLib
-Imports System.DateTime
-Imports System.Management
-
-Imports Microsoft.VisualBasic.FileIO.FileSystem
-Imports Microsoft.Win32
-Imports System.Security.Permissions
-
-Imports System.Runtime.CompilerServices
-Imports System.Data.SqlClient
-Imports System.Data.OleDb
-Imports System.DBNull
-Imports System.Drawing
-Imports System.Threading
-
-
-Imports System.Configuration
-
 Partial Public Class frm_Main
     Inherits System.Windows.Forms.Form
 

@@ -1,12 +1,3 @@
-Imports System.Management
-Imports WUApiLib
-Imports System.Runtime.InteropServices
-Imports Microsoft.Win32
-Imports CULT = System.Globalization.CultureInfo
-Imports RGX = System.Text.RegularExpressions.Regex
-Imports SIO = System.IO
-
-
 Partial Public Class frm_Main
     Inherits System.Windows.Forms.Form
 

@@ -1,14 +1,5 @@
-Imports System
-Imports System.Security.AccessControl
-
 Imports System.ComponentModel
-Imports System.Drawing
-Imports System.Windows.Forms
-Imports System.Management
-Imports System.Net.Mail
-Imports Microsoft.Win32
 Imports WUApiLib
-
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frm_Main

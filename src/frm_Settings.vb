@@ -1,9 +1,6 @@
 Option Compare Text
 
-Imports Microsoft.VisualBasic.FileIO.FileSystem
-Imports Microsoft.VisualBasic.FileIO
 Imports System.IO
-Imports System.Text
 Imports Microsoft.Win32
 
 Public Class frm_Settings
