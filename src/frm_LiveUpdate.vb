@@ -134,7 +134,7 @@ Public Class frm_LiveUpdate
         My.Forms.frm_WebBrowser.ShowDialog()
     End Sub
 
-    Private Sub btn_Quit_Click(sender As Object, e As EventArgs) Handles btn_Close.Click
+    Private Sub btn_Close_Click(sender As Object, e As EventArgs) Handles btn_Close.Click
         Me.Close()
     End Sub
 
@@ -180,11 +180,11 @@ Public Class frm_LiveUpdate
         btn_History.BackColor = Color.LightGreen
     End Sub
 
-    Private Sub btn_Run_Update_MouseEnter(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseEnter
+    Private Sub btn_Execute_Update_MouseEnter(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseEnter
         btn_Execute_Update.BackColor = Color.Yellow
     End Sub
 
-    Private Sub btn_Run_Update_MouseLeave(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseLeave
+    Private Sub btn_Execute_Update_MouseLeave(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseLeave
         btn_Execute_Update.BackColor = Color.YellowGreen
     End Sub
 

@@ -193,7 +193,7 @@ Partial Public Class frm_Main
     End Sub
 
     Private Sub dgv_WSH_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv_WSH.ColumnHeaderMouseClick
-        Dim cell = dgv_WSH.Columns(e.ColumnIndex)
+        Dim column = dgv_WSH.Columns(e.ColumnIndex)
         'Rt Clickでcontext メニュー
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' get cur position
@@ -204,7 +204,7 @@ Partial Public Class frm_Main
         Else
             ' Clicking the column 7 header sorts by column 16 instead and toggles the direction.
             ' Any sortOrder other than "Asc" sorts descending first.
-            If cell.Index = 7 Then
+            If column.Index = 7 Then
                 'Click at "Fixed"
                 If sortOrder = "Asc" Then
                     Me.dgv_WSH.Sort(Me.dgv_WSH.Columns(16), System.ComponentModel.ListSortDirection.Ascending)
@@ -229,7 +229,7 @@ Partial Public Class frm_Main
     ''' the switch. The form is always placed and shown before the caption decides whether it stays
     ''' visible.
     ''' </summary>
-    Private Sub btn_Chart_Click(sender As Object, e As EventArgs) Handles btn_Show_Summary.Click
+    Private Sub btn_Show_Summary_Click(sender As Object, e As EventArgs) Handles btn_Show_Summary.Click
         prc_Adjust_frm_Summary()
         frm_Summary.Show()
         frm_Summary.TopMost = True

@@ -235,10 +235,10 @@ Partial Public Class frm_Main
                 Exit Sub
 
             ElseIf myTitle.Contains(" KB") = True Then
-                Dim str1 As Integer
-                str1 = myTitle.IndexOf(" KB")
+                Dim kbPos As Integer
+                kbPos = myTitle.IndexOf(" KB")
                 ' Accepts " KB" only when six digits follow it.
-                If myTitle.Length >= str1 + 9 AndAlso IsNumeric(myTitle.Substring(str1 + 3, 6)) = True Then
+                If myTitle.Length >= kbPos + 9 AndAlso IsNumeric(myTitle.Substring(kbPos + 3, 6)) = True Then
                     startPos = myTitle.IndexOf(" KB") + 3
                     Call prc_Get_KB_Numeric()
                     KB_ID = "KB" + kbNumeric
@@ -248,9 +248,9 @@ Partial Public Class frm_Main
             End If
 
             If myTitle.Contains("KB ") = True Then
-                Dim str1 As Integer
-                str1 = myTitle.IndexOf("KB ")
-                If myTitle.Length >= str1 + 9 AndAlso IsNumeric(myTitle.Substring(str1 + 3, 6)) = True Then
+                Dim kbPos As Integer
+                kbPos = myTitle.IndexOf("KB ")
+                If myTitle.Length >= kbPos + 9 AndAlso IsNumeric(myTitle.Substring(kbPos + 3, 6)) = True Then
                     startPos = myTitle.IndexOf("KB ") + 3
                     Call prc_Get_KB_Numeric()
                     KB_ID = "KB" + kbNumeric
@@ -271,15 +271,15 @@ Partial Public Class frm_Main
     ' ============================================================================================================================
     Private Sub prc_Get_KB_Numeric()
         Try
-            Dim str1 As Integer
-            str1 = 0
+            Dim digitCount As Integer
+            digitCount = 0
             kbNumeric = ""
             ' Reads at most seven digits from startPos and stops at the first non-digit. The i =
             ' lastPos check takes a final digit and stops before Substring can run past the end.
             ' Example: "Update KB4100000" with startPos at "4" gives "4100000". myTitle, startPos
             ' and lastPos are form fields the caller must set first.
             For i = startPos To startPos + 7
-                If str1 = 7 Then Exit Sub
+                If digitCount = 7 Then Exit Sub
 
                 If i = lastPos Then
                     If IsNumeric(myTitle.Substring(i, 1)) = True Then
@@ -291,7 +291,7 @@ Partial Public Class frm_Main
                 If myTitle.Substring(i, 1) >= "0" Then
                     If myTitle.Substring(i, 1) <= "9" Then
                         kbNumeric += myTitle.Substring(i, 1)
-                        str1 += 1
+                        digitCount += 1
                     Else
                         Exit Sub
                     End If
@@ -422,9 +422,9 @@ Partial Public Class frm_Main
                             ' "000000001234567". An empty or non-integer value gives all zeros.
                             dgv_WSH(16, WSH_Row).Value = "000000000000000"
                         Else
-                            Dim kb_num As Int64
-                            If Int64.TryParse(dgv_WUA(5, WUA_Row).Value.ToString, kb_num) = True Then
-                                dgv_WSH(16, WSH_Row).Value = Format(kb_num, "000000000000000")
+                            Dim downloadSize As Int64
+                            If Int64.TryParse(dgv_WUA(5, WUA_Row).Value.ToString, downloadSize) = True Then
+                                dgv_WSH(16, WSH_Row).Value = Format(downloadSize, "000000000000000")
                             Else
                                 dgv_WSH(16, WSH_Row).Value = "000000000000000"
                             End If

@@ -806,10 +806,10 @@ Public Class frm_Search
     Private Sub rbt_OverWrite_MouseLeave(sender As Object, e As EventArgs) Handles rbt_OverWrite.MouseLeave
         lbl_Msg_Bottom.Text = ""
     End Sub
-    Private Sub rbt_AddWrite_MouseEnter(sender As Object, e As EventArgs) Handles rbt_AppendWrite.MouseEnter
+    Private Sub rbt_AppendWrite_MouseEnter(sender As Object, e As EventArgs) Handles rbt_AppendWrite.MouseEnter
         lbl_Msg_Bottom.Text = ToolTip1.GetToolTip(rbt_AppendWrite)
     End Sub
-    Private Sub rbt_AddWrite_MouseLeave(sender As Object, e As EventArgs) Handles rbt_AppendWrite.MouseLeave
+    Private Sub rbt_AppendWrite_MouseLeave(sender As Object, e As EventArgs) Handles rbt_AppendWrite.MouseLeave
         lbl_Msg_Bottom.Text = ""
     End Sub
     Private Sub cmb_YYYYMM_From_MouseEnter(sender As Object, e As EventArgs) Handles cmb_YYYYMM_From.MouseEnter

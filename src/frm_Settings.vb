@@ -103,8 +103,8 @@ Public Class frm_Settings
         End If
 
         Dim intLoop1 As Integer = 0
-        Dim intLoop2 As Integer = 0
-        Dim intLoop3 As Integer = 0
+        Dim rowIndex As Integer = 0
+        Dim columnIndex As Integer = 0
 
         Input_TextFile = New Microsoft.VisualBasic.FileIO.TextFieldParser(FileName_with_Path)
 
@@ -120,24 +120,24 @@ Public Class frm_Settings
 
             Dim CurrentField As String
             For Each CurrentField In CurrentRow
-                frm_Main.dgv_WSH(intLoop3, intLoop2).Value = CurrentField
-                intLoop3 += 1
+                frm_Main.dgv_WSH(columnIndex, rowIndex).Value = CurrentField
+                columnIndex += 1
             Next
 
             ' Option Compare Text makes this match case-insensitive. The red text and pink row
             ' style stay with the row through the later sort.
-            If frm_Main.dgv_WSH(1, intLoop2).Value = frm_Main.cons_Uninstalled Then
-                frm_Main.dgv_WSH(1, intLoop2).Style.ForeColor = Color.Red
+            If frm_Main.dgv_WSH(1, rowIndex).Value = frm_Main.cons_Uninstalled Then
+                frm_Main.dgv_WSH(1, rowIndex).Style.ForeColor = Color.Red
                 For i = 0 To frm_Main.dgv_WSH.ColumnCount - 1
-                    frm_Main.dgv_WSH(i, intLoop2).Style.BackColor = Color.Pink
+                    frm_Main.dgv_WSH(i, rowIndex).Style.BackColor = Color.Pink
                 Next
             End If
 
             'ソート用の列に値をコピーしておく
-            frm_Main.dgv_WSH(17, intLoop2).Value = frm_Main.dgv_WSH(0, intLoop2).Value & " " & frm_Main.dgv_WSH(1, intLoop2).Value
+            frm_Main.dgv_WSH(17, rowIndex).Value = frm_Main.dgv_WSH(0, rowIndex).Value & " " & frm_Main.dgv_WSH(1, rowIndex).Value
 
-            intLoop3 = 0
-            intLoop2 += 1
+            columnIndex = 0
+            rowIndex += 1
             intLoop1 += 1
 
         Loop
@@ -209,7 +209,7 @@ Public Class frm_Settings
 
                 ' The last column gets no trailing comma.
                 Select Case iColumnCount
-                    Case frm_Main.dgv_wsh.ColumnCount - 1
+                    Case frm_Main.dgv_WSH.ColumnCount - 1
                         TextLine = TextLine & cellData
                     Case Else
                         TextLine = TextLine & cellData & ","

@@ -11,7 +11,7 @@ Public Class frm_Summary
     Dim summaryRow As Integer = 0
 
 
-    Private Sub frm_Chart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_Summary_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' ユーザーデータの表出力
         Call prc_Prepare_DGV()
