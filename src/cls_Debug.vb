@@ -47,10 +47,7 @@ Public Class cls_Debug
     ''' exceptions are not caught here.
     ''' </summary>
     Public Sub prc_Get_All_properties_WUA()
-        Dim frm0 As frm_Main = frm_Main
-        Dim intRow As Object = 0
-        For Each oUpdate As WUApiLib.IUpdate In frm0.UpdateSearchResult.Updates
-            intRow += 1
+        For Each oUpdate As WUApiLib.IUpdate In frm_Main.UpdateSearchResult.Updates
             Debug.WriteLine("--------------------------")
             Debug.WriteLine("AutoSelectOnWebSites = " & oUpdate.AutoSelectOnWebSites)
             Debug.WriteLine("CanRequireSource = " & oUpdate.CanRequireSource)
@@ -93,7 +90,6 @@ Public Class cls_Debug
             Debug.WriteLine("UninstallationNotes = " & oUpdate.UninstallationNotes)
         Next
         Debug.WriteLine("--------------------------")
-        frm0 = Nothing
     End Sub
 
     ''' <summary>

@@ -174,15 +174,13 @@ Public Class frm_Export
                 End If
 
                 ' 列の数だけループにて、カンマを要素に連結していく
-                With c
-                    Select Case c
-                        ' No comma after the last column.
-                        Case dgv_Export.ColumnCount - 1
-                            TextLine &= cellData
-                        Case Else
-                            TextLine &= cellData & ","
-                    End Select
-                End With
+                Select Case c
+                    ' No comma after the last column.
+                    Case dgv_Export.ColumnCount - 1
+                        TextLine &= cellData
+                    Case Else
+                        TextLine &= cellData & ","
+                End Select
             Next
             ' カンマ区切りのテキストを行に書き込み
             TextFile.WriteLine(TextLine)
@@ -396,8 +394,7 @@ Public Class frm_Export
         ' dataGridViewの列書き込み
         TextFile.Write("<tr>")
         For c As Integer = 0 To dgv_Export.ColumnCount - 1
-            Dim str As String = ""
-            str = Replace(dgv_Export.Columns(c).Name, "Exp_", "", 1, , CompareMethod.Text)
+            Dim str As String = Replace(dgv_Export.Columns(c).Name, "Exp_", "", 1, , CompareMethod.Text)
             If str = "" Then
                 str = " "
             End If
@@ -502,15 +499,12 @@ Public Class frm_Export
                                             frm_Main.regSubKeyValue, _
                                             True)
         Dim regkey0 As RegistryKey
-        With Registry.CurrentUser
-            regkey0 = Registry.CurrentUser
-            ' CreateSubKey opens the key if it already exists, so this write works whether or not
-            ' the read step created it.
-            regkey0 = _
-                regkey0.CreateSubKey(frm_Main.regSubKeyValue)
-            regkey0.SetValue("SelectedPath", mySelectedPath)
-            regkey0.Close()
-        End With
+        ' CreateSubKey opens the key if it already exists, so this write works whether or not
+        ' the read step created it.
+        regkey0 = _
+            Registry.CurrentUser.CreateSubKey(frm_Main.regSubKeyValue)
+        regkey0.SetValue("SelectedPath", mySelectedPath)
+        regkey0.Close()
         regkey.Close()
     End Sub
 #End Region

@@ -217,8 +217,7 @@ Partial Public Class frm_Main
         End If
     End Sub
     Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
-        Dim mySender As String = e.ClickedItem.Name
-        cls_ContextMenu.prc_Clicked_ContextMenu_WSH(mySender)
+        cls_ContextMenu.prc_Clicked_ContextMenu_WSH(e.ClickedItem.Name)
     End Sub
     Private Sub btn_Search_Click(sender As Object, e As EventArgs) Handles btn_Search.Click
         btn_Search.Enabled = False
@@ -336,8 +335,8 @@ Partial Public Class frm_Main
         Dim wk_Msg = History_Date.Substring(0, 4) & "年" & History_Date.Substring(4, 2) & "月" & History_Date.Substring(6, 2) & "日"
         If chk_Hidden_WinDefender.Checked Then
             ' RowCount includes hidden rows, so the total counts them too.
-            lbl_Msg_Bottom.Text = wk_Msg & " に取得された履歴です［所要時間：" & ElapseTime & "］" & "（" & dgv_WSH.RowCount.ToString & " 件。　" & "このうち " & (int_HiddenCount).ToString & " 件は非表示）"
-            lbl_Top_HiddenCount.Text = "（" & (int_HiddenCount).ToString & " 件は非表示）"
+            lbl_Msg_Bottom.Text = wk_Msg & " に取得された履歴です［所要時間：" & ElapseTime & "］" & "（" & dgv_WSH.RowCount.ToString & " 件。　" & "このうち " & int_HiddenCount.ToString & " 件は非表示）"
+            lbl_Top_HiddenCount.Text = "（" & int_HiddenCount.ToString & " 件は非表示）"
         Else
             lbl_Msg_Bottom.Text = wk_Msg & " に取得された履歴です［所要時間：" & ElapseTime & "］" & "（" & dgv_WSH.RowCount.ToString & " 件）"
             lbl_Top_HiddenCount.Text = ""

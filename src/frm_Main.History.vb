@@ -215,10 +215,10 @@ Partial Public Class frm_Main
             regkey.SetValue("Size_Main_W", "940")
             regkey.SetValue("Size_Main_H", "600")
         Else
-            regkey.SetValue("Location_Main_X", CType(Me.Location.X, Integer))
-            regkey.SetValue("Location_Main_Y", CType(Me.Location.Y, Integer))
-            regkey.SetValue("Size_Main_W", CType(Me.Size.Width, Integer))
-            regkey.SetValue("Size_Main_H", CType(Me.Size.Height, Integer))
+            regkey.SetValue("Location_Main_X", Me.Location.X)
+            regkey.SetValue("Location_Main_Y", Me.Location.Y)
+            regkey.SetValue("Size_Main_W", Me.Size.Width)
+            regkey.SetValue("Size_Main_H", Me.Size.Height)
         End If
         regkey.Close()
     End Sub

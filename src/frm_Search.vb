@@ -389,7 +389,7 @@ Public Class frm_Search
                             '検索に合致しない時
                             '追記にチェックが入っていて、まだ非表示になっておらず、追記指定前から非表示になっていない行であれば
                             If rbt_AppendWrite.Checked AndAlso                          '[追記] であり
-                                dgv_Search.Rows(i).Visible = Visible Then               '見えているままであれば
+                                dgv_Search.Rows(i).Visible = True Then                  '見えているままであれば
                                 ' In append mode a non-matching row that is still shown stays
                                 ' shown and is counted. hitCnt then covers rows kept from earlier
                                 ' searches as well as new matches.
@@ -409,7 +409,7 @@ Public Class frm_Search
                         Else
                             '検索に合致しない時
                             If rbt_AppendWrite.Checked AndAlso                          '[追記] であり
-                                dgv_Search.Rows(i).Visible = Visible Then               '見えているままであれば
+                                dgv_Search.Rows(i).Visible = True Then                  '見えているままであれば
                                 ' Same append rule as in the Uninstalled branch.
                                 hitCnt += 1                                             '見えている行と見えない行を足し合わせた行数を加算する
                             Else
@@ -430,7 +430,7 @@ Public Class frm_Search
 
                             hitCnt += 1
                             dgv_Search.Rows(i).Visible = True
-                        ElseIf rbt_AppendWrite.Checked AndAlso dgv_Search.Rows(i).Visible = Visible Then
+                        ElseIf rbt_AppendWrite.Checked AndAlso dgv_Search.Rows(i).Visible = True Then
                             hitCnt += 1
                         Else
                             dgv_Search.Rows(i).Visible = False
@@ -443,7 +443,7 @@ Public Class frm_Search
                             dgv_Search.Rows(i).Visible = True          '表示する
                         Else
                             If rbt_AppendWrite.Checked AndAlso                    '[追記] であり
-                                    dgv_Search.Rows(i).Visible = Visible Then         '見えているままであれば
+                                    dgv_Search.Rows(i).Visible = True Then            '見えているままであれば
                                 ' Same append rule as in the month branch.
                                 hitCnt += 1                                       '見えている行と見えない行を足し合わせた行数を加算する
                             Else
@@ -710,8 +710,7 @@ Public Class frm_Search
     End Sub
 
     Private Sub ContextMenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
-        Dim ItemName As String = e.ClickedItem.Name
-        Call cls_ContextMenu.prc_Clicked_ContextMenu_Search(ItemName)
+        Call cls_ContextMenu.prc_Clicked_ContextMenu_Search(e.ClickedItem.Name)
     End Sub
 
     Private Sub txt_ID_KeyDown(sender As Object, e As KeyEventArgs) Handles txt_SB_ID.KeyDown, txt_KB_ID.KeyDown

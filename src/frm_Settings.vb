@@ -102,7 +102,6 @@ Public Class frm_Settings
             Exit Sub
         End If
 
-        Dim intLoop1 As Integer = 0
         Dim rowIndex As Integer = 0
         Dim columnIndex As Integer = 0
 
@@ -138,7 +137,6 @@ Public Class frm_Settings
 
             columnIndex = 0
             rowIndex += 1
-            intLoop1 += 1
 
         Loop
 
