@@ -1,14 +1,6 @@
 Partial Public Class frm_Main
     Inherits System.Windows.Forms.Form
 
-
-#Region "Private Declarations"
-
-    'Windows フォーム デザイナーで必要です。
-
-#End Region
-
-
 #Region "Data Displays"
 
     Private Sub dgv_WSH_MouseEnter(sender As Object, e As EventArgs) Handles dgv_WSH.MouseEnter
